@@ -1,0 +1,57 @@
+Partial Class frmEditRule
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents vsIndexTab1 As C1.Win.C1Command.C1DockingTab
+    Friend WithEvents C1DockingTabPage1 As C1.Win.C1Command.C1DockingTabPage
+    Friend WithEvents grpDates As System.Windows.Forms.GroupBox
+    Friend WithEvents txtDateLastUsed As C1.Win.C1Input.C1TextBox
+    Friend WithEvents txtDateLastModified As C1.Win.C1Input.C1TextBox
+    Friend WithEvents txtDateCreated As C1.Win.C1Input.C1TextBox
+    Friend WithEvents lblLastUsed As C1.Win.C1SuperTooltip.C1SuperLabel
+    Friend WithEvents lblLastModified As C1.Win.C1SuperTooltip.C1SuperLabel
+    Friend WithEvents lblDateCreated As C1.Win.C1SuperTooltip.C1SuperLabel
+    Friend WithEvents lblRuleNameDescription As C1.Win.C1SuperTooltip.C1SuperLabel
+    Friend WithEvents txtTag As C1.Win.C1Input.C1TextBox
+    Friend WithEvents chkEnabled As System.Windows.Forms.CheckBox
+    Friend WithEvents grpWhatToPrint As System.Windows.Forms.GroupBox
+    Friend WithEvents lblWhatToPrintInstructions As C1.Win.C1SuperTooltip.C1SuperLabel
+    Friend WithEvents txtPrintAttachmentsFilter As C1.Win.C1Input.C1TextBox
+    Friend WithEvents chkPrintAttachmentsWanted As System.Windows.Forms.CheckBox
+    Friend WithEvents chkPrintEmailWanted As System.Windows.Forms.CheckBox
+    Friend WithEvents grpFilterRules As System.Windows.Forms.GroupBox
+    Friend WithEvents txtFilterTo As C1.Win.C1Input.C1TextBox
+    Friend WithEvents txtFilterSenderAddress As C1.Win.C1Input.C1TextBox
+    Friend WithEvents txtSender As C1.Win.C1Input.C1TextBox
+    Friend WithEvents txtSubject As C1.Win.C1Input.C1TextBox
+    Friend WithEvents chkFilterTo As System.Windows.Forms.CheckBox
+    Friend WithEvents chkFilterSenderAddress As System.Windows.Forms.CheckBox
+    Friend WithEvents chkFilterSender As System.Windows.Forms.CheckBox
+    Friend WithEvents chkFilterSubject As System.Windows.Forms.CheckBox
+    Friend WithEvents optFilterOnlyThose As System.Windows.Forms.RadioButton
+    Friend WithEvents optFilterAllEmails As System.Windows.Forms.RadioButton
+    Friend WithEvents grpFoldersToMonitor As System.Windows.Forms.GroupBox
+    Friend WithEvents lstFolderName As C1.Win.C1List.C1List
+    Friend WithEvents cmdChooseMultiFolder As C1.Win.C1Input.C1Button
+    Friend WithEvents cmdChooseSingleFolder As C1.Win.C1Input.C1Button
+    Friend WithEvents C1DockingTabPage2 As C1.Win.C1Command.C1DockingTabPage
+    Friend WithEvents lblOverallOptionsInstructions As C1.Win.C1SuperTooltip.C1SuperLabel
+    Friend WithEvents grpActions As System.Windows.Forms.GroupBox
+    Friend WithEvents grpPrinter As System.Windows.Forms.GroupBox
+    Friend WithEvents C1DockingTabPage3 As C1.Win.C1Command.C1DockingTabPage
+    Friend WithEvents grpEmailOptions As System.Windows.Forms.GroupBox
+    Friend WithEvents cboPageNumbersAlignment As C1.Win.C1List.C1Combo
+    Friend WithEvents lblPageNumbersInstructions As C1.Win.C1SuperTooltip.C1SuperLabel
+    Friend WithEvents cboPageNumberPosition As C1.Win.C1List.C1Combo
+    Friend WithEvents chkRemoveEmailHeaderWanted As System.Windows.Forms.CheckBox
+    Friend WithEvents chkPageNumbersWanted As System.Windows.Forms.CheckBox
+    Friend WithEvents chkIncludeAccountNameWanted As System.Windows.Forms.CheckBox
+    Friend WithEvents C1DockingTabPage4 As C1.Win.C1Command.C1DockingTabPage
+    Friend WithEvents C1DockingTabPage5 As C1.Win.C1Command.C1DockingTabPage
+    Friend WithEvents grpImageOptions As System.Windows.Forms.GroupBox
+    Friend WithEvents lblImageInstructions As C1.Win.C1SuperTooltip.C1SuperLabel
+    Friend WithEvents cmdCancel As C1.Win.C1Input.C1Button
+    Friend WithEvents cmdOk As C1.Win.C1Input.C1Button
+    Friend WithEvents lblPrinterName As C1.Win.C1SuperTooltip.C1SuperLabel
+    Friend WithEvents lblActionsInstructions As C1.Win.C1SuperTooltip.C1SuperLabel
+    Friend WithEvents cmdPageSetup As C1.Win.C1Input.C1Button
+End Class

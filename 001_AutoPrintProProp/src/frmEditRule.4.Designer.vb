@@ -1,0 +1,55 @@
+Partial Class frmEditRule
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents cboImagePagePositionVertical As C1.Win.C1List.C1Combo
+    Friend WithEvents lblImagePagePositionHorizontal As C1.Win.C1SuperTooltip.C1SuperLabel
+    Friend WithEvents cboImagePagePositionHorizontal As C1.Win.C1List.C1Combo
+    Friend WithEvents grpImagePageScalingOptions As System.Windows.Forms.GroupBox
+    Friend WithEvents optImageResizeNone As System.Windows.Forms.RadioButton
+    Friend WithEvents optImageResizeScale As System.Windows.Forms.RadioButton
+    Friend WithEvents optImageResizeReduce As System.Windows.Forms.RadioButton
+    Friend WithEvents chkImageOffsetHardMargins As System.Windows.Forms.CheckBox
+    Friend WithEvents chkImageAutoRotateWanted As System.Windows.Forms.CheckBox
+    Friend WithEvents lblImageFileTypesSupported As C1.Win.C1SuperTooltip.C1SuperLabel
+    Friend WithEvents lblWordFromPage As System.Windows.Forms.Label
+    Friend WithEvents txtWordToPage As C1.Win.C1Input.C1TextBox
+    Friend WithEvents lblWordToPage As C1.Win.C1SuperTooltip.C1SuperLabel
+    Friend WithEvents txtWordFromPage As C1.Win.C1Input.C1TextBox
+    Friend WithEvents lblWordPagesToPrint As C1.Win.C1SuperTooltip.C1SuperLabel
+    Friend WithEvents cboWordPageType As C1.Win.C1List.C1Combo
+    Friend WithEvents lblEmailFromPage As System.Windows.Forms.Label
+    Friend WithEvents txtEmailToPage As C1.Win.C1Input.C1TextBox
+    Friend WithEvents lblEmailToPage As C1.Win.C1SuperTooltip.C1SuperLabel
+    Friend WithEvents txtEmailFromPage As C1.Win.C1Input.C1TextBox
+    Friend WithEvents lblEmailPagesToPrint As C1.Win.C1SuperTooltip.C1SuperLabel
+    Friend WithEvents cboEmailPageType As C1.Win.C1List.C1Combo
+    Friend WithEvents txtPDFToPage As C1.Win.C1Input.C1TextBox
+    Friend WithEvents lblPDFToPage As C1.Win.C1SuperTooltip.C1SuperLabel
+    Friend WithEvents txtPDFFromPage As C1.Win.C1Input.C1TextBox
+    Friend WithEvents lblPDFPagesToPrint As C1.Win.C1SuperTooltip.C1SuperLabel
+    Friend WithEvents cboPDFPageType As C1.Win.C1List.C1Combo
+    Friend WithEvents lblImageFromPage As System.Windows.Forms.Label
+    Friend WithEvents txtImageToPage As C1.Win.C1Input.C1TextBox
+    Friend WithEvents lblImageToPage As C1.Win.C1SuperTooltip.C1SuperLabel
+    Friend WithEvents txtImageFromPage As C1.Win.C1Input.C1TextBox
+    Friend WithEvents lblImagePagesToPrint As C1.Win.C1SuperTooltip.C1SuperLabel
+    Friend WithEvents cboImagePageType As C1.Win.C1List.C1Combo
+    Friend WithEvents chkIncludeHeaderWanted As System.Windows.Forms.CheckBox
+    Friend WithEvents cboHeaderStyle As C1.Win.C1List.C1Combo
+    Friend WithEvents lbl2PauseforSeconds As C1.Win.C1SuperTooltip.C1SuperLabel
+    Friend WithEvents txtPauseForSeconds As C1.Win.C1Input.C1TextBox
+    Friend WithEvents lbl1PauseForSeconds As C1.Win.C1SuperTooltip.C1SuperLabel
+    Friend WithEvents cboCategoryFailure As C1.Win.C1List.C1Combo
+    Friend WithEvents lblWordLeaveBlankInstructions As System.Windows.Forms.Label
+    Friend WithEvents lblEmailLeaveBlankInstructions As System.Windows.Forms.Label
+    Friend WithEvents lblPDFLeaveBlankInstructions As System.Windows.Forms.Label
+    Friend WithEvents lblPDFFromPage As System.Windows.Forms.Label
+    Friend WithEvents lblImageLeaveBlankInstructions As System.Windows.Forms.Label
+    Public WithEvents FramePrintMethods As System.Windows.Forms.GroupBox
+    Public WithEvents optBasic As System.Windows.Forms.RadioButton
+    Public WithEvents optBuiltIn As System.Windows.Forms.RadioButton
+    Public WithEvents lblInstructions As System.Windows.Forms.Label
+    Friend WithEvents ToolTip1 As System.Windows.Forms.ToolTip
+    Friend WithEvents cmdHardMarginsPageSetup As C1.Win.C1Input.C1Button
+    Friend WithEvents chkAlwaysUseTheDefaultPrinterWanted As System.Windows.Forms.CheckBox
+End Class
