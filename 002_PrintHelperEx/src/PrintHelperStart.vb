@@ -38,41 +38,11 @@ Module PrintHelperStart
     ''' defaults when the file is absent.
     ''' </summary>
     Public Function FetchPageSettings(ByVal fileName As String) As Printing.PageSettings
-        Dim settingsFile As XElement = ReadSettingsFile(fileName)
-        Dim pageSettings As New Printing.PageSettings(FetchPrinterSettings(fileName))
-        If settingsFile Is Nothing Then Return pageSettings
-        For Each size As Printing.PaperSize In pageSettings.PrinterSettings.PaperSizes
-            If size.PaperName = settingsFile.Element("PaperName").Value Then pageSettings.PaperSize = size
-        Next
-        pageSettings.Landscape = CBool(settingsFile.Element("Landscape").Value)
-        pageSettings.Margins = New Printing.Margins(CInt(settingsFile.Element("MarginLeft").Value), CInt(settingsFile.Element("MarginRight").Value),
-                                                    CInt(settingsFile.Element("MarginTop").Value), CInt(settingsFile.Element("MarginBottom").Value))
-        Return pageSettings
+        Return AutoPrintPro.AutoPrintProShared.CPrinterSettings.ReadPageSettings(fileName)
     End Function
 
-    ''' <summary>
-    ''' The printer named in the page settings file, else the one its name carries
-    ''' ("PageSettings - name.xml"), else the default printer.
-    ''' </summary>
     Public Function FetchPrinterSettings(ByVal fileName As String) As Printing.PrinterSettings
-        Dim settingsFile As XElement = ReadSettingsFile(fileName)
-        Dim printerSettings As New Printing.PrinterSettings
-        Dim printerName As String = ""
-        If settingsFile IsNot Nothing Then
-            printerName = settingsFile.Element("PrinterName").Value
-        ElseIf fileName.StartsWith("PageSettings - ") Then
-            printerName = IO.Path.GetFileNameWithoutExtension(fileName).Substring("PageSettings - ".Length)
-        End If
-        For Each installed As String In Printing.PrinterSettings.InstalledPrinters
-            If installed = printerName OrElse YSUtil_MakeValidFileName(installed) = printerName Then printerSettings.PrinterName = installed
-        Next
-        Return printerSettings
-    End Function
-
-    Private Function ReadSettingsFile(ByVal fileName As String) As XElement
-        Dim fullName As String = YSUtil_GetAppDataFolder(False) & fileName
-        If Not IO.File.Exists(fullName) Then Return Nothing
-        Return XElement.Load(fullName)
+        Return FetchPageSettings(fileName).PrinterSettings
     End Function
 
 End Module
