@@ -374,6 +374,8 @@ ErrorHandler:
         m_initializing = True
         YSUtil_SetTheme(Me)
         YSUtil_LoadLanguageStrings(m_langStrings, "AutoPrintPro")
+        SetControlsWithLocalStrings()
+        LoadHelpText()
         LoadValues()
 
         RefreshErrorState()
@@ -1081,7 +1083,7 @@ ErrorHandler:
                         ' here, and the run ends through ErrorHandler.
                         aMailItem = olEntry
                         aRDOMail = aRDOSession.GetRDOObjectFromOutlookObject(aMailItem)
-                        printStatus = rule.Print(m_rdoSession, GlobalShared.m_engine.olApp, m_langStrings, aRDOMail)
+                        printStatus = rule.Print(aRDOSession, GlobalShared.m_engine.olApp, m_langStrings, aRDOMail)
 
                         rule.DateModified = Now
                         rule.DateLastUsed = Now
@@ -1342,7 +1344,7 @@ ErrorHandler:
             Dim rdoMessage As Redemption.RDOMail
             If fileExtension = ".msg" Then
                 rdoMessage = aRDOSession.GetMessageFromMsgFile(lstPrintNowFileList.GetItemText(j, 0).ToString(), False)
-                printStatus = rule.Print(m_rdoSession, GlobalShared.m_engine.olApp, m_langStrings, rdoMessage)
+                printStatus = rule.Print(aRDOSession, GlobalShared.m_engine.olApp, m_langStrings, rdoMessage)
             Else
                 'The problem here is that many eml files don't print correctly or are not read by Redemption correctly. 
                 'In order to get around that we are going to bring the file into Redemption with the GetMessageFromMsgFile function.
@@ -1366,7 +1368,7 @@ ErrorHandler:
                 rdoMessage.MessageClass = "IPM.Note"
                 rdoMessage.Save()
 
-                printStatus = rule.Print(m_rdoSession, GlobalShared.m_engine.olApp, m_langStrings, rdoMessage)
+                printStatus = rule.Print(aRDOSession, GlobalShared.m_engine.olApp, m_langStrings, rdoMessage)
                 ' The temporary copy is removed once the message has printed.
                 GlobalShared.MyDeleteFile(destinationFileName)
             End If

@@ -45,7 +45,7 @@ Partial Public Class frmEditRule
         End If
     End Sub
 
-    Private Sub frmEditRule_FormClosing(ByVal sender As System.Object, ByVal e As System.Windows.Forms.FormClosingEventArgs)
+    Private Sub frmEditRule_FormClosing(ByVal sender As System.Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
         On Error GoTo ErrorHandler
 
         ' A close that comes from saving (m_saving set) skips the prompt and raises no AllDone
@@ -88,7 +88,7 @@ ErrorHandler:
         Me.Close()
     End Sub
 
-    Private Sub frmEditRule_Load(sender As Object, e As EventArgs)
+    Private Sub frmEditRule_Load(sender As Object, e As EventArgs) Handles Me.Load
         On Error GoTo ErrorHandler
 
         ' nLine records the section reached and is shown by the error handler. The section values

@@ -21,6 +21,11 @@ Partial Public Class frmEditRule
     Private m_olApp As Microsoft.Office.Interop.Outlook.Application
 
     ''' <summary>
+    ''' The rule the dialog edits, set through the Rule property before the form loads.
+    ''' </summary>
+    Private m_rule As AutoPrintProShared.CRule
+
+    ''' <summary>
     ''' A Boolean field starts as False, so the rule counts as existing until this is set to True.
     ''' </summary>
     Private m_ruleIsNew As Boolean

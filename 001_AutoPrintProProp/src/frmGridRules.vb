@@ -34,6 +34,8 @@ Public Class frmGridRules
 
     Dim m_olApp As Outlook.Application
     Dim m_rules As AutoPrintPro.AutoPrintProShared.CRules
+    Dim m_rule As AutoPrintPro.AutoPrintProShared.CRule
+    Dim m_copyAddRule As AutoPrintPro.AutoPrintProShared.CRule
     Dim m_scrollToRow As Integer
     Dim m_addingNewRule As Boolean
 

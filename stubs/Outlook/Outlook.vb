@@ -66,6 +66,16 @@ Namespace Global.Microsoft.Office.Interop.Outlook
         End Function
 
         ''' <summary>
+        ''' The mail item with this EntryID (its path in the store); fails for anything else.
+        ''' </summary>
+        Public Function GetItemFromID(ByVal entryID As String, Optional ByVal storeID As Object = Nothing) As Object
+            If entryID Is Nothing OrElse entryID = "" OrElse Path.IsPathRooted(entryID) OrElse entryID.Contains("..") OrElse Not File.Exists(Path.Combine(m_root, entryID)) Then
+                Throw New System.Runtime.InteropServices.COMException("The operation failed. An object could not be found.")
+            End If
+            Return New MailItem(Path.Combine(m_root, entryID), entryID)
+        End Function
+
+        ''' <summary>
         ''' Lets the user pick a folder from a plain list of the store's folders; Nothing on Cancel.
         ''' </summary>
         Public Function PickFolder() As MAPIFolder
