@@ -99,3 +99,46 @@ Public Module Printouts
     End Function
 
 End Module
+
+''' <summary>
+''' Messages for the tests: .eml files written into a mailbox folder, read back as the page reads
+''' them.
+''' </summary>
+Public Module Messages
+
+    ''' <summary>
+    ''' Writes an .eml from Alice Baker to the print room (Carl Dent in CC) with the attachments
+    ''' (file name and content).
+    ''' </summary>
+    Public Function MakeEml(ByVal fileName As String, ByVal subject As String, ByVal body As String, ByVal ParamArray attachments As Tuple(Of String, Byte())()) As String
+        Dim text As New System.Text.StringBuilder
+        text.Append("From: Alice Baker <alice@example.com>" & vbCrLf & "To: Print Room <print@example.com>" & vbCrLf & "Cc: Carl Dent <carl@example.com>" & vbCrLf)
+        text.Append("Subject: " & subject & vbCrLf & "Date: Mon, 02 Mar 2026 09:30:00 +0000" & vbCrLf & "MIME-Version: 1.0" & vbCrLf)
+        text.Append("Content-Type: multipart/mixed; boundary=""part""" & vbCrLf & vbCrLf & "--part" & vbCrLf & "Content-Type: text/plain; charset=utf-8" & vbCrLf & vbCrLf & body & vbCrLf)
+        For Each attachment In attachments
+            text.Append("--part" & vbCrLf & "Content-Type: application/octet-stream; name=""" & attachment.Item1 & """" & vbCrLf)
+            text.Append("Content-Disposition: attachment; filename=""" & attachment.Item1 & """" & vbCrLf & "Content-Transfer-Encoding: base64" & vbCrLf & vbCrLf)
+            text.Append(Convert.ToBase64String(attachment.Item2, Base64FormattingOptions.InsertLineBreaks) & vbCrLf)
+        Next
+        text.Append("--part--" & vbCrLf)
+        File.WriteAllText(fileName, text.ToString())
+        Return fileName
+    End Function
+
+    Public Function PngBytes() As Byte()
+        Using image As New Drawing.Bitmap(40, 20), stream As New MemoryStream
+            image.Save(stream, Drawing.Imaging.ImageFormat.Png)
+            Return stream.ToArray()
+        End Using
+    End Function
+
+    ''' <summary>
+    ''' The message of the store (OUTLOOK_STORE) with this EntryID, through the MAPI stand-in.
+    ''' </summary>
+    Public Function StoreMessage(ByVal entryId As String) As Redemption.RDOMail
+        Dim olApp As New Microsoft.Office.Interop.Outlook.Application
+        Dim session As New Redemption.RDOSession With {.MAPIOBJECT = olApp.GetNamespace("MAPI").MAPIOBJECT}
+        Return session.GetRDOObjectFromOutlookObject(olApp.GetNamespace("MAPI").GetItemFromID(entryId))
+    End Function
+
+End Module
