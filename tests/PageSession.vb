@@ -24,13 +24,38 @@ Public Module UiThread
         Dim failure As Exception = Nothing
         m_invoker.Invoke(New MethodInvoker(
             Sub()
+                m_unanswered.Clear()
+                Dim guard As New Timer With {.Interval = 1000}
+                AddHandler guard.Tick, AddressOf CloseForgottenDialogs
+                guard.Start()
                 Try
                     action()
                 Catch ex As Exception
                     failure = ex
+                Finally
+                    guard.Dispose()
                 End Try
             End Sub))
         If failure IsNot Nothing Then Runtime.ExceptionServices.ExceptionDispatchInfo.Capture(failure).Throw()
+        Assert.Empty(m_unanswered)
+    End Sub
+
+    Private ReadOnly m_unanswered As New List(Of String)
+    Private ReadOnly m_since As New Dictionary(Of Form, DateTime)
+
+    ''' <summary>
+    ''' A modal dialog that no answer takes within 15 seconds is closed and kept as unanswered, so
+    ''' that an unexpected message fails the test instead of stopping it.
+    ''' </summary>
+    Private Sub CloseForgottenDialogs(ByVal sender As Object, ByVal e As EventArgs)
+        For Each dialog In Application.OpenForms.Cast(Of Form)().Where(Function(f) f.Modal AndAlso f.Visible).ToList()
+            If Not m_since.ContainsKey(dialog) Then m_since(dialog) = DateTime.Now
+            If DateTime.Now - m_since(dialog) > TimeSpan.FromSeconds(15) Then
+                m_unanswered.Add(Dialogs.MessageText(dialog))
+                dialog.DialogResult = DialogResult.Cancel
+                dialog.Close()
+            End If
+        Next
     End Sub
 
     ''' <summary>
