@@ -76,4 +76,26 @@ Public Class PrintHelperTests
         Assert.Equal("1,2", PrintPdf(encrypted))
     End Sub
 
+    <Fact>
+    Public Sub HardMarginsPageSettingsOfThePrinterAreUsedWhenSaved()
+        Dim pdf As String = MakePdf(1)
+        SetOption("SettingsPrinterName", "PDF")
+        Dim hardMargins As String = YSUtil_GetAppDataFolder(False) & "PageSettings - PDFPDF.xml"
+        File.WriteAllText(hardMargins, "<PageSettings><PrinterName>PDF</PrinterName><PaperName>US Letter</PaperName><Landscape>false</Landscape>" &
+                          "<MarginLeft>0</MarginLeft><MarginRight>0</MarginRight><MarginTop>0</MarginTop><MarginBottom>0</MarginBottom></PageSettings>")
+        Try
+            ' The Atalasoft route prints on the saved page settings (here US Letter paper).
+            SetOption("PDFPrintStyle", "Basic")
+            Dim before = JobsNow()
+            Assert.Equal(0, RunProgram("PrintHelperEx.exe", """" & pdf & """"))
+            NewJobs(before)
+            Dim printed As String = Directory.GetFiles(OutputFolder, "*.pdf").Where(Function(f) Not before.Contains(f)).Single()
+            Using document = UglyToad.PdfPig.PdfDocument.Open(printed)
+                Assert.Equal(612, CInt(document.GetPage(1).Width))
+            End Using
+        Finally
+            File.Delete(hardMargins)
+        End Try
+    End Sub
+
 End Class

@@ -150,4 +150,57 @@ Public Class RuleEditorTests
             End Sub)
     End Sub
 
+    <Fact>
+    Public Sub FolderPickersMoveToFolderAndPrinterAndPageSetups()
+        UiThread.Run(
+            Sub()
+                Using session As New PageSession
+                    Dim rule As CRule = FullRule()
+                    rule.SettingsPrinterName = "Old Printer"
+                    Dim editor As frmEditRule = OpenEditor(session, rule)
+                    Dim folders = Field(Of C1.Win.C1List.C1List)(editor, "lstFolderName")
+                    Using dialogs As New Dialogs(Handle(Of ElnetoShared.frmPickOutlookFolders)(Sub(picker) picker.tvwFolders.SelectedNode = picker.tvwFolders.Nodes(0).Nodes(0).Nodes(0)))
+                        PageSession.Click(Field(Of Control)(editor, "cmdChooseSingleFolder"))
+                    End Using
+                    Assert.Equal({"\\Mailbox\Inbox\Projects"}, folders.Items.Cast(Of String)())
+                    Using dialogs As New Dialogs(Handle(Of ElnetoShared.frmPickOutlookFolders)(
+                        Sub(picker)
+                            picker.tvwFolders.Nodes(0).Nodes(0).Checked = True
+                            picker.tvwFolders.Nodes(0).Nodes(1).Checked = True
+                        End Sub))
+                        PageSession.Click(Field(Of Control)(editor, "cmdChooseMultiFolder"))
+                    End Using
+                    Assert.Equal({"\\Mailbox\Inbox", "\\Mailbox\Inbox\Projects", "\\Mailbox\Printed"}, folders.Items.Cast(Of String)())
+
+                    Using dialogs As New Dialogs(Handle(Of Microsoft.Office.Interop.Outlook.PickFolderDialog)(Sub(picker) picker.lstFolders.SelectedItem = "\\Mailbox\Inbox\Projects"))
+                        PageSession.Click(Field(Of Control)(editor, "cmdMoveToFolder"))
+                    End Using
+                    Assert.Equal("\\Mailbox\Inbox\Projects", Field(Of Control)(editor, "txtMoveToFolder").Text)
+
+                    Using dialogs As New Dialogs(Press("OK"))
+                        PageSession.Click(Field(Of Control)(editor, "cmdPrinterSetup"))
+                    End Using
+                    Assert.Equal("PDF", Field(Of Control)(editor, "txtPrinterName").Text)
+
+                    Dim landscape As Func(Of Form, Boolean) = Handle(Of Form)(Sub(dialog) AllControls(dialog).OfType(Of RadioButton)().First(Function(r) r.Name = "radio_landscape").Checked = True)
+                    Using dialogs As New Dialogs(landscape, landscape)
+                        PageSession.Click(Field(Of Control)(editor, "cmdPageSetup"))
+                        PageSession.Click(Field(Of Control)(editor, "cmdHardMarginsPageSetup"))
+                    End Using
+                    For Each printerName In {"PDF", "PDFPDF"}
+                        Dim pageSettings = CPrinterSettings.ReadPageSettings(CPrinterSettings.SettingsFileName(printerName))
+                        Assert.True(pageSettings.Landscape)
+                        Assert.Equal("PDF", pageSettings.PrinterSettings.PrinterName)
+                    Next
+
+                    Assert.Equal({"Outlook must be restarted in order to monitor these folders."}, PressOk(editor, Press("OK")))
+                    Dim saved As CRule = session.Rules().Item(0)
+                    Assert.Equal({"Inbox", "Inbox/Projects", "Printed"}, saved.MonitoredFolderList.Select(Function(f) f.EntryId))
+                    Assert.Equal("\\Mailbox\Inbox\Projects", saved.MonitoredFolderList.Item(1).FullPathName)
+                    Assert.Equal("Inbox/Projects", saved.OptionsMoveToFolderEntryId)
+                    Assert.Equal("PDF", saved.SettingsPrinterName)
+                End Using
+            End Sub)
+    End Sub
+
 End Class

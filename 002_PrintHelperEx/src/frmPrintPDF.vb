@@ -238,7 +238,7 @@ AtalasoftPrintPDF_Error:
         Dim printerName As String = GetSetting(m_appTitle, m_section, "SettingsPrinterName", "")
         lineNumber = 3
         'If the printer name setup file PageSettings - hp1200PDF.xml exists use it, otherwise use the default PageSettings.xml
-        If System.IO.File.Exists(ElnetoShared.CYSUtil.YSUtil_MakeValidFileName(printerName) & "PDF.xml") Then
+        If System.IO.File.Exists(ElnetoShared.CYSUtil.YSUtil_GetAppDataFolder(False) & "PageSettings - " & ElnetoShared.CYSUtil.YSUtil_MakeValidFileName(printerName) & "PDF.xml") Then
             pageSettings = FetchPageSettings("PageSettings - " & ElnetoShared.CYSUtil.YSUtil_MakeValidFileName(printerName) & "PDF.xml")
             printSettings = FetchPrinterSettings("PageSettings - " & ElnetoShared.CYSUtil.YSUtil_MakeValidFileName(printerName) & "PDF.xml")
 
@@ -441,7 +441,7 @@ FetchAtalasoftPageScaleType_Error:
 
             'Printer settings bring printer and orientation information from PDF
             'so if printer or orientation is passed it is ignored
-            If System.IO.File.Exists(ElnetoShared.CYSUtil.YSUtil_MakeValidFileName(printerName) & "PDF.xml") Then
+            If System.IO.File.Exists(ElnetoShared.CYSUtil.YSUtil_GetAppDataFolder(False) & "PageSettings - " & ElnetoShared.CYSUtil.YSUtil_MakeValidFileName(printerName) & "PDF.xml") Then
                 pageSettings = FetchPageSettings("PageSettings - " & ElnetoShared.CYSUtil.YSUtil_MakeValidFileName(printerName) & "PDF.xml")
             Else
                 pageSettings = FetchPageSettings("PageSettings - " & ElnetoShared.CYSUtil.YSUtil_MakeValidFileName(printerName) & ".xml")
