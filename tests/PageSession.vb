@@ -134,7 +134,9 @@ Public Module Answer
         Return Function(dialog)
                    Dim button As Button = AllControls(dialog).OfType(Of Button)().FirstOrDefault(Function(b) b.Text.Replace("&", "") = buttonText)
                    If button Is Nothing Then Return False
-                   button.PerformClick()
+                   ' Clicked once the answering tick has returned, so that a dialog which the click
+                   ' opens is answered in its turn.
+                   dialog.BeginInvoke(New MethodInvoker(AddressOf button.PerformClick))
                    Return True
                End Function
     End Function

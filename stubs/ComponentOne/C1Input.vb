@@ -19,6 +19,26 @@ Namespace Win.C1Input
         Public Property VisualStyle As VisualStyle
         Public Property VisualStyleBaseStyle As VisualStyle
 
+        ''' <summary>
+        ''' The click handlers run before the button's DialogResult reaches a modal form, as the form
+        ''' closes after them on .NET (Mono would raise the form's closing events first).
+        ''' </summary>
+        Protected Overrides Sub OnClick(ByVal e As EventArgs)
+            Dim result As DialogResult = DialogResult
+            If result = DialogResult.None Then
+                MyBase.OnClick(e)
+                Return
+            End If
+            DialogResult = DialogResult.None
+            Try
+                MyBase.OnClick(e)
+            Finally
+                DialogResult = result
+            End Try
+            Dim form As Form = FindForm()
+            If form IsNot Nothing AndAlso Not form.IsDisposed AndAlso form.Modal Then form.DialogResult = result
+        End Sub
+
         Public Sub BeginInit() Implements ISupportInitialize.BeginInit
         End Sub
 
