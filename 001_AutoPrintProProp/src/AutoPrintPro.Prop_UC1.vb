@@ -1109,7 +1109,7 @@ ErrorHandler:
         If m_keepGoing = False Then
             lblMailProgress.Text = "Print Cancel Total = " & j.ToString()
         Else
-            lblMailProgress.Text = "Completed Total  = " & j.ToString()
+            lblMailProgress.Text = "Completed Total  = " & (j - 1).ToString()
         End If
         olFolder = Nothing
         cmdPrintNow.Enabled = True
