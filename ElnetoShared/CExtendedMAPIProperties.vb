@@ -27,6 +27,7 @@ Public Class CExtendedMAPIProperties
                     End If
                 End Sub
             If dialog.ShowDialog() <> DialogResult.OK OrElse chosen.Count = 0 Then Return False
+            If folders Is Nothing Then folders = New Dictionary(Of String, CFolder)
             folders.Clear()
             For Each node As TreeNode In chosen
                 Dim folder As CFolder = node.Tag

@@ -323,6 +323,7 @@ ErrHandler:
 
         ' Set before Close so the result is already Ok when the form closes.
         m_result = MsgBoxResult.Ok
+        Me.DialogResult = CType(m_result, DialogResult)
         Me.Close()
 
         Exit Sub
