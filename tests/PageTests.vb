@@ -4,12 +4,6 @@
 ''' </summary>
 Public Class PageTests
 
-    Private Shared Function Lang(ByVal id As String) As String
-        Dim strings As Dictionary(Of String, String) = Nothing
-        YSUtil_LoadLanguageStrings(strings, "AutoPrintPro")
-        Return strings(id)
-    End Function
-
     <Fact>
     Public Sub OpensWithSavedOptionsChosenFoldersAndLabels()
         UiThread.Run(

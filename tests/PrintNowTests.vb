@@ -3,12 +3,6 @@
 ''' </summary>
 Public Class PrintNowTests
 
-    Private Shared Function Lang(ByVal id As String) As String
-        Dim strings As Dictionary(Of String, String) = Nothing
-        YSUtil_LoadLanguageStrings(strings, "AutoPrintPro")
-        Return strings(id)
-    End Function
-
     Private Shared Function Pick(ByVal ParamArray paths As String()) As Func(Of Form, Boolean)
         Return Handle(Of ElnetoShared.frmPickOutlookFolders)(
             Sub(picker)

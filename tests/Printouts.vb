@@ -36,6 +36,15 @@ Public Module Printouts
         Return fileName
     End Function
 
+    ''' <summary>
+    ''' The page's language string with this id.
+    ''' </summary>
+    Public Function Lang(ByVal id As String) As String
+        Dim strings As Dictionary(Of String, String) = Nothing
+        YSUtil_LoadLanguageStrings(strings, "AutoPrintPro")
+        Return strings(id)
+    End Function
+
     Public Sub SetOption(ByVal key As String, ByVal value As Object)
         SaveSetting(YSUtil_GetAppTitle(), "AutoPrintPro", key, CStr(value))
     End Sub

@@ -60,7 +60,7 @@ Namespace Win.C1List
         ''' <summary>
         ''' The text of a row (from 0); the columns of a row are separated by semicolons.
         ''' </summary>
-        Public Function GetItemText(ByVal row As Integer, ByVal col As Integer) As String
+        Public Overloads Function GetItemText(ByVal row As Integer, ByVal col As Integer) As String
             Dim columns As String() = CStr(Items(row)).Split(";"c)
             Return If(col = 0, CStr(Items(row)), If(col < columns.Length, columns(col), ""))
         End Function
