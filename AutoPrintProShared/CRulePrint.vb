@@ -140,11 +140,7 @@ Partial Public Class CRule
             Dim pages As List(Of Integer) = ChosenPages(pageCount, OptionsEmailPageTypes, OptionsEmailPageFrom, OptionsEmailPageTo)
             If pages.Count = 0 Then Return
             Dim index As Integer = 0
-            Using document As New PrintDocument
-                document.DocumentName = documentName
-                document.PrinterSettings = pageSettings.PrinterSettings
-                document.DefaultPageSettings = pageSettings
-                document.PrintController = New StandardPrintController
+            Using document As PrintDocument = NewDocument(documentName, pageSettings)
                 AddHandler document.PrintPage,
                     Sub(sender As Object, e As PrintPageEventArgs)
                         e.Graphics.PageUnit = GraphicsUnit.Point
@@ -163,6 +159,14 @@ Partial Public Class CRule
             End Using
         End Using
     End Sub
+
+    ''' <summary>
+    ''' A print job on the page settings' printer, with no status window.
+    ''' </summary>
+    Private Shared Function NewDocument(ByVal documentName As String, ByVal pageSettings As PageSettings) As PrintDocument
+        Return New PrintDocument With {.DocumentName = documentName, .PrinterSettings = pageSettings.PrinterSettings,
+                                       .DefaultPageSettings = pageSettings, .PrintController = New StandardPrintController}
+    End Function
 
     Private Sub DrawPageNumber(ByVal g As Graphics, ByVal font As Font, ByVal text As String, ByVal area As RectangleF)
         Dim size As SizeF = g.MeasureString(text, font)
@@ -267,11 +271,7 @@ Partial Public Class CRule
             Dim frames As List(Of Integer) = ChosenPages(frameCount, OptionsImagePageTypes, OptionsImagePageFrom, OptionsImagePageTo)
             If frames.Count = 0 Then Return True
             Dim index As Integer = 0
-            Using document As New PrintDocument
-                document.DocumentName = Path.GetFileName(fileName)
-                document.PrinterSettings = pageSettings.PrinterSettings
-                document.DefaultPageSettings = pageSettings
-                document.PrintController = New StandardPrintController
+            Using document As PrintDocument = NewDocument(Path.GetFileName(fileName), pageSettings)
                 AddHandler document.QueryPageSettings,
                     Sub(sender As Object, e As QueryPageSettingsEventArgs)
                         If OptionsImageAutoRotateWanted Then e.PageSettings.Landscape = image.Width > image.Height

@@ -227,6 +227,20 @@ Public Class PageSession
         Application.DoEvents()
     End Sub
 
+    ''' <summary>
+    ''' Clicks a print button and its Cancel button as soon as the run lets the message loop in.
+    ''' </summary>
+    Public Shared Sub ClickThenCancel(ByVal printButton As Control, ByVal cancelButton As Control)
+        Using cancel As New Timer With {.Interval = 1}
+            AddHandler cancel.Tick, Sub()
+                                        cancel.Stop()
+                                        Click(cancelButton)
+                                    End Sub
+            cancel.Start()
+            Click(printButton)
+        End Using
+    End Sub
+
     Public Shared Sub Hover(ByVal target As Control)
         GetType(Control).GetMethod("OnMouseMove", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(target, {New MouseEventArgs(MouseButtons.None, 0, 2, 2, 0)})
     End Sub

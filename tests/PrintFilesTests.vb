@@ -36,15 +36,8 @@ Public Class PrintFilesTests
                     Assert.Equal({"EngineQueue: AutoPrintPro; Status:Busy", "EngineQueue: AutoPrintPro; Status:Ready"}, session.Host.Engine.Messages)
                     Assert.Empty(Directory.GetFiles(YSUtil_GetTempFolderPath(), "AutoPrintPro*.msg"))
 
-                    Using cancel As New Timer With {.Interval = 1}
-                        AddHandler cancel.Tick, Sub()
-                                                    cancel.Stop()
-                                                    PageSession.Click(session.Find(Of Control)("cmdMSGCancel"))
-                                                End Sub
-                        before = JobsNow()
-                        cancel.Start()
-                        PageSession.Click(session.Find(Of Control)("cmdPrintMSGNow"))
-                    End Using
+                    before = JobsNow()
+                    PageSession.ClickThenCancel(session.Find(Of Control)("cmdPrintMSGNow"), session.Find(Of Control)("cmdMSGCancel"))
                     Assert.InRange(NewJobs(before, 3, 8).Count, 1, 2)
                     Assert.Equal("Print Cancel", session.Find(Of Control)("lblMsgProgress").Text)
                 End Using

@@ -76,15 +76,8 @@ Public Class PrintNowTests
                     Assert.NotEqual(Date.MinValue, session.Rules().Item(0).DateLastUsed)
 
                     ' Cancel stops after the item being printed.
-                    Using cancel As New Timer With {.Interval = 1}
-                        AddHandler cancel.Tick, Sub()
-                                                    cancel.Stop()
-                                                    PageSession.Click(session.Find(Of Control)("cmdCancel"))
-                                                End Sub
-                        before = JobsNow()
-                        cancel.Start()
-                        PageSession.Click(printNow)
-                    End Using
+                    before = JobsNow()
+                    PageSession.ClickThenCancel(printNow, session.Find(Of Control)("cmdCancel"))
                     Dim printed As Integer = NewJobs(before, 3, 8).Count
                     Assert.InRange(printed, 1, 2)
                     Assert.Equal("Print Cancel Total = " & printed, session.Find(Of Control)("lblMailProgress").Text)
