@@ -77,8 +77,14 @@ Public Class CRules
         Return m_rules.FirstOrDefault(Function(r) r.Tag = tag)
     End Function
 
+    ''' <summary>
+    ''' Removes the rule with this RuleId; each rule after it moves down one id, so the ids stay 1..Count.
+    ''' </summary>
     Public Sub RemoveByRuleId(ByVal ruleId As Integer)
         m_rules.RemoveAll(Function(r) r.RuleId = ruleId)
+        For Each rule As CRule In m_rules.Where(Function(r) r.RuleId > ruleId)
+            rule.RuleId -= 1
+        Next
     End Sub
 
     Private Shared Sub WriteLog(ByVal functionName As String, ByVal msg As String)

@@ -100,6 +100,18 @@ Public Class RulesListTests
                     Assert.Equal({"Print Emails (toolbar button)", "Rule C"}, Enumerable.Range(0, 2).Select(Function(i) session.Rules().Item(i).Tag))
                     Assert.Equal(3, Grid(form).Rows.Count)
 
+                    ' A rule added after the delete gets a free id; Edit and Delete reach it.
+                    EditThrough(form, "cmdAdd", Sub(editor) CType(PageSession.Member(editor, "txtTag"), Control).Text = "Rule New")
+                    Assert.Equal({1, 2, 3}, Enumerable.Range(0, 3).Select(Function(i) session.Rules().Item(i).RuleId))
+                    SelectRows(form, 3)
+                    EditThrough(form, "cmdEdit", Sub(editor) Assert.Equal("Rule New", CType(PageSession.Member(editor, "txtTag"), Control).Text))
+                    SelectRows(form, 3)
+                    Using answers As New Dialogs(Press("Yes"))
+                        PageSession.Click(CType(PageSession.Member(form, "cmdDelete"), Control))
+                        Assert.Equal({"Are you sure you want to delete the selected rules?"}, answers.Said)
+                    End Using
+                    Assert.Equal({"Print Emails (toolbar button)", "Rule C"}, Enumerable.Range(0, 2).Select(Function(i) session.Rules().Item(i).Tag))
+
                     PageSession.Click(CType(PageSession.Member(form, "cmdCancel"), Control))
                     Assert.Equal(3, session.Rules().Count)
                     Assert.Equal("Rule A", session.Rules().Item(0).Tag)
