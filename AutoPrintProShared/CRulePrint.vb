@@ -4,6 +4,8 @@
 Partial Public Class CRule
 
     Private Shared ReadOnly m_imageTypes As String() = {".bmp", ".jpg", ".jpeg", ".png", ".gif", ".tif", ".tiff", ".wmf", ".emf"}
+    Private Shared ReadOnly m_wordTypes As String() = {".doc", ".docx", ".rtf", ".txt"}
+    Private Shared ReadOnly m_excelTypes As String() = {".xls", ".xlsx", ".csv"}
 
     ''' <summary>
     ''' Prints the message as the rule says and then takes the rule's actions. True when all that
@@ -208,19 +210,19 @@ Partial Public Class CRule
 #Region "The attachments"
 
     ''' <summary>
-    ''' Saves the attachment into the temp folder and prints it: a PDF through PrintHelperEx, an
-    ''' image with the rule's image options. Other types have no print route here.
+    ''' Saves the attachment into the temp folder and prints it by its route. Other types have no
+    ''' print route here.
     ''' </summary>
     Private Function PrintAttachment(ByVal attachment As Redemption.RDOAttachment, ByVal printerName As String) As Boolean
-        Dim extension As String = LCase(Path.GetExtension(attachment.FileName))
-        If extension <> ".pdf" AndAlso Not m_imageTypes.Contains(extension) Then
+        Dim route As Func(Of String, String, Boolean) = AttachmentRoute(LCase(Path.GetExtension(attachment.FileName)))
+        If route Is Nothing Then
             Log("Attachment " & attachment.FileName & " has no print route here", True)
             Return False
         End If
         Dim fileName As String = YSUtil_GetTempFolderPath() & YSUtil_MakeValidFileName(attachment.FileName)
         Try
             attachment.SaveAsFile(fileName)
-            Dim printed As Boolean = If(extension = ".pdf", PrintPdf(fileName, printerName), PrintImage(fileName, printerName))
+            Dim printed As Boolean = route(fileName, printerName)
             Log(If(printed, "Printed", "Could not print") & " the attachment " & attachment.FileName, Not printed)
             If printed Then Pause()
             Return printed
@@ -230,6 +232,71 @@ Partial Public Class CRule
         Finally
             MyDeleteFile(fileName)
         End Try
+    End Function
+
+    ''' <summary>
+    ''' A PDF through PrintHelperEx, an image with the rule's image options, Word and Excel files
+    ''' through Word and Excel, an HTML page by the rule's HTML print method; else Nothing.
+    ''' </summary>
+    Private Function AttachmentRoute(ByVal extension As String) As Func(Of String, String, Boolean)
+        Dim isHtml As Boolean = extension = ".htm" OrElse extension = ".html"
+        If extension = ".pdf" Then Return AddressOf PrintPdf
+        If m_imageTypes.Contains(extension) Then Return AddressOf PrintImage
+        If m_wordTypes.Contains(extension) OrElse (isHtml AndAlso OptionsHTMLPrintMethod = "Word") Then Return AddressOf PrintWithWord
+        If m_excelTypes.Contains(extension) Then Return AddressOf PrintWithExcel
+        If isHtml Then Return AddressOf PrintHtml
+        Return Nothing
+    End Function
+
+    ''' <summary>
+    ''' Word opens the file read-only with the rule's Word password and prints the rule's pages
+    ''' (all, odd or even; From-To when both are set) to the printer.
+    ''' </summary>
+    Private Function PrintWithWord(ByVal fileName As String, ByVal printerName As String) As Boolean
+        Dim word As Object = CreateObject("Word.Application")
+        Try
+            Dim document As Object = word.Documents.Open(FileName:=fileName, [ReadOnly]:=True, PasswordDocument:=OptionsWordPassword)
+            word.ActivePrinter = printerName
+            If OptionsWordPageFrom > 0 AndAlso OptionsWordPageTo > 0 Then
+                document.PrintOut(Background:=False, Range:=3, From:=CStr(OptionsWordPageFrom), [To]:=CStr(OptionsWordPageTo), PageType:=OptionsWordPageTypes)
+            Else
+                document.PrintOut(Background:=False, PageType:=OptionsWordPageTypes)
+            End If
+            document.Close(SaveChanges:=0)
+            Return True
+        Finally
+            word.Quit()
+        End Try
+    End Function
+
+    ''' <summary>
+    ''' Excel opens the file read-only with the rule's Excel password and prints the whole workbook
+    ''' (0), its first (1) or its last worksheet (-1) to the printer.
+    ''' </summary>
+    Private Function PrintWithExcel(ByVal fileName As String, ByVal printerName As String) As Boolean
+        Dim excel As Object = CreateObject("Excel.Application")
+        Try
+            Dim workbook As Object = excel.Workbooks.Open(Filename:=fileName, [ReadOnly]:=True, Password:=OptionsExcelPassword)
+            Select Case OptionsExcelWorksheetsToPrint
+                Case 1 : workbook.Worksheets.Item(1).PrintOut(ActivePrinter:=printerName)
+                Case -1 : workbook.Worksheets.Item(workbook.Worksheets.Count).PrintOut(ActivePrinter:=printerName)
+                Case Else : workbook.PrintOut(ActivePrinter:=printerName)
+            End Select
+            workbook.Close(SaveChanges:=False)
+            Return True
+        Finally
+            excel.Quit()
+        End Try
+    End Function
+
+    ''' <summary>
+    ''' The page's text, tags removed, printed as the e-mail body is.
+    ''' </summary>
+    Private Function PrintHtml(ByVal fileName As String, ByVal printerName As String) As Boolean
+        Dim text As String = Regex.Replace(File.ReadAllText(fileName), "<(head|script|style)\b.*?</\1>", "", RegexOptions.Singleline Or RegexOptions.IgnoreCase)
+        text = Regex.Replace(text, "<(br|/p|/div|/tr|/li|/h\d)\b[^>]*>", vbLf, RegexOptions.IgnoreCase)
+        PrintText(Net.WebUtility.HtmlDecode(Regex.Replace(text, "<[^>]*>", "")), Path.GetFileName(fileName), printerName)
+        Return True
     End Function
 
     ''' <summary>

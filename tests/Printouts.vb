@@ -134,6 +134,22 @@ Public Module Messages
         Return fileName
     End Function
 
+    ''' <summary>
+    ''' A zip package of the named XML parts, as .docx and .xlsx files are.
+    ''' </summary>
+    Public Function ZipPackage(ByVal ParamArray parts As Tuple(Of String, String)()) As Byte()
+        Using buffer As New MemoryStream
+            Using archive As New Compression.ZipArchive(buffer, Compression.ZipArchiveMode.Create)
+                For Each part In parts
+                    Using writer As New StreamWriter(archive.CreateEntry(part.Item1).Open())
+                        writer.Write(part.Item2)
+                    End Using
+                Next
+            End Using
+            Return buffer.ToArray()
+        End Using
+    End Function
+
     Public Function PngBytes() As Byte()
         Using image As New Drawing.Bitmap(40, 20), stream As New MemoryStream
             image.Save(stream, Drawing.Imaging.ImageFormat.Png)

@@ -120,6 +120,63 @@ Public Class RulePrintTests
         Assert.DoesNotContain("Line 1 of", range(0))
     End Sub
 
+    Private Const SpreadsheetMain As String = "xmlns=""http://schemas.openxmlformats.org/spreadsheetml/2006/main"""
+
+    ''' <summary>
+    ''' A .docx whose pages read "Word page 1" to "Word page 3", an .xlsx with the worksheets North
+    ''' and South (a shared-string label and a number each), and an HTML page.
+    ''' </summary>
+    Private Shared Function OfficeFiles() As Tuple(Of String, Byte())()
+        Dim paragraphs = Enumerable.Range(1, 3).Select(Function(n) "<w:p><w:r>" & If(n > 1, "<w:br w:type=""page""/>", "") & "<w:t>Word page " & n & "</w:t></w:r></w:p>")
+        Dim docx As Byte() = ZipPackage(Tuple.Create("word/document.xml", "<w:document xmlns:w=""http://schemas.openxmlformats.org/wordprocessingml/2006/main""><w:body>" & String.Concat(paragraphs) & "</w:body></w:document>"))
+        Dim sheet = Function(n As Integer) Tuple.Create("xl/worksheets/sheet" & n & ".xml", "<worksheet " & SpreadsheetMain & "><sheetData><row r=""1""><c r=""A1"" t=""s""><v>" & (n - 1) & "</v></c><c r=""B1""><v>" & (n * 100) & "</v></c></row></sheetData></worksheet>")
+        Dim xlsx As Byte() = ZipPackage(
+            Tuple.Create("xl/workbook.xml", "<workbook " & SpreadsheetMain & " xmlns:r=""http://schemas.openxmlformats.org/officeDocument/2006/relationships""><sheets><sheet name=""North"" sheetId=""1"" r:id=""rId1""/><sheet name=""South"" sheetId=""2"" r:id=""rId2""/></sheets></workbook>"),
+            Tuple.Create("xl/_rels/workbook.xml.rels", "<Relationships xmlns=""http://schemas.openxmlformats.org/package/2006/relationships""><Relationship Id=""rId1"" Target=""worksheets/sheet1.xml""/><Relationship Id=""rId2"" Target=""worksheets/sheet2.xml""/></Relationships>"),
+            Tuple.Create("xl/sharedStrings.xml", "<sst " & SpreadsheetMain & "><si><t>North total</t></si><si><t>South total</t></si></sst>"),
+            sheet(1), sheet(2))
+        Dim html As Byte() = Text.Encoding.UTF8.GetBytes("<html><head><title>Hidden title</title></head><body><p>Opening &amp; hours</p></body></html>")
+        Return {Tuple.Create("letter.docx", docx), Tuple.Create("totals.xlsx", xlsx), Tuple.Create("hours.html", html)}
+    End Function
+
+    <Fact>
+    Public Sub WordExcelAndHtmlAttachmentsPrintWithTheRulesOptions()
+        Dim entryId As String = Store("office.eml", "Three documents.", OfficeFiles())
+        Dim rule As CRule = PrintRule()
+        rule.WhatToPrintEmailWanted = False
+        rule.OptionsAddPageNumbersToEmailsWanted = True
+        rule.OptionsWordPageFrom = 2
+        rule.OptionsWordPageTo = 3
+        Dim before = JobsNow()
+        Assert.True(rule.Print(m_rdo, m_olApp, Nothing, StoreMessage(entryId)))
+        Dim jobs = NewJobs(before, 3)
+        Assert.Equal({"Word page 2", "Word page 3"}, jobs(0))
+        Assert.Equal({"North total 100", "South total 200"}, jobs(1))
+        Assert.Equal("Opening & hours Page 1", jobs(2).Single())
+
+        rule.OptionsWordPageFrom = 0
+        rule.OptionsWordPageTo = 0
+        rule.OptionsWordPageTypes = 2
+        rule.OptionsExcelWorksheetsToPrint = 1
+        rule.WhatToPrintAttachmentsFilter = "*.docx;*.xlsx"
+        before = JobsNow()
+        Assert.True(rule.Print(m_rdo, m_olApp, Nothing, StoreMessage(entryId)))
+        jobs = NewJobs(before, 2)
+        Assert.Equal({"Word page 2"}, jobs(0))
+        Assert.Equal({"North total 100"}, jobs(1))
+
+        ' The last worksheet, and the HTML page through Word (no page number).
+        rule.OptionsWordPageTypes = 0
+        rule.OptionsExcelWorksheetsToPrint = -1
+        rule.OptionsHTMLPrintMethod = "Word"
+        rule.WhatToPrintAttachmentsFilter = "*.xlsx;*.html"
+        before = JobsNow()
+        Assert.True(rule.Print(m_rdo, m_olApp, Nothing, StoreMessage(entryId)))
+        jobs = NewJobs(before, 2)
+        Assert.Equal({"South total 200"}, jobs(0))
+        Assert.Equal("Opening & hours", jobs(1).Single())
+    End Sub
+
     <Fact>
     Public Sub ActionsFollowTheResult()
         Dim rule As New CRule With {.Enabled = True, .ConditionTypeAllWanted = True, .SettingsSetCategoryWhenSuccessfullyPrinted = "Printed",
@@ -131,7 +188,7 @@ Public Class RulePrintTests
         Assert.Equal("Printed", moved.Categories)
         Assert.False(moved.UnRead)
 
-        ' A failed print: an attachment with no print route here.
+        ' A failed print: an attachment that Word can't open.
         Dim entryId As String = Store("letter.eml", "A letter.", Tuple.Create("letter.docx", New Byte() {1, 2, 3}))
         rule.WhatToPrintAttachmentsWanted = True
         rule.WhatToPrintAttachmentsFilter = "*.*"
