@@ -10,21 +10,21 @@ Namespace Excel
 
         Public ReadOnly Property Workbooks As New Workbooks
 
+        ''' <summary>
+        ''' Nothing to release: a file is read whole when it opens.
+        ''' </summary>
         Public Sub Quit()
-            Workbooks.Opened.Clear()
         End Sub
 
     End Class
 
     Public Class Workbooks
 
-        Friend ReadOnly Opened As New List(Of Workbook)
-
         ''' <summary>
         ''' Opens the file; one that is not .xlsx or .csv, or not readable, throws.
         ''' </summary>
         Public Function Open(ByVal Filename As String, Optional ByVal [ReadOnly] As Boolean = False, Optional ByVal Password As String = "") As Workbook
-            Dim workbook As New Workbook(Me, Path.GetFileName(Filename))
+            Dim workbook As New Workbook(Path.GetFileName(Filename))
             Select Case LCase(Path.GetExtension(Filename))
                 Case ".xlsx"
                     ReadXlsx(Filename, workbook)
@@ -39,7 +39,6 @@ Namespace Excel
                 Case Else
                     Throw New IOException("Excel cannot open " & Path.GetFileName(Filename))
             End Select
-            Opened.Add(workbook)
             Return workbook
         End Function
 
@@ -80,12 +79,10 @@ Namespace Excel
 
     Public Class Workbook
 
-        Private ReadOnly m_workbooks As Workbooks
         Friend ReadOnly Name As String
         Public ReadOnly Property Worksheets As New Sheets
 
-        Friend Sub New(ByVal workbooks As Workbooks, ByVal name As String)
-            m_workbooks = workbooks
+        Friend Sub New(ByVal name As String)
             Me.Name = name
         End Sub
 
@@ -97,7 +94,6 @@ Namespace Excel
         End Sub
 
         Public Sub Close(Optional ByVal SaveChanges As Boolean = False)
-            m_workbooks.Opened.Remove(Me)
         End Sub
 
     End Class

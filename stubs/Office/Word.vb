@@ -16,15 +16,16 @@ Namespace Word
             Documents = New Documents(Me)
         End Sub
 
+        ''' <summary>
+        ''' Nothing to release: a file is read whole when it opens.
+        ''' </summary>
         Public Sub Quit()
-            Documents.Opened.Clear()
         End Sub
 
     End Class
 
     Public Class Documents
 
-        Friend ReadOnly Opened As New List(Of Document)
         Private ReadOnly m_application As Application
 
         Friend Sub New(ByVal application As Application)
@@ -46,9 +47,7 @@ Namespace Word
                 Case Else
                     Throw New IOException("Word cannot open " & Path.GetFileName(FileName))
             End Select
-            Dim document As New Document(m_application, Path.GetFileName(FileName), blocks)
-            Opened.Add(document)
-            Return document
+            Return New Document(m_application, Path.GetFileName(FileName), blocks)
         End Function
 
         ''' <summary>
@@ -109,7 +108,6 @@ Namespace Word
         End Sub
 
         Public Sub Close(Optional ByVal SaveChanges As Integer = 0)
-            m_application.Documents.Opened.Remove(Me)
         End Sub
 
     End Class
