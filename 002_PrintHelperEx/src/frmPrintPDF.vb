@@ -301,6 +301,7 @@ AtalasoftPrintPDF_Error:
         If printPageType = 0 Then '0 = AllPages
 
             If (printPageFrom <> 0) And (printPageTo <> 0) Then
+                m_imagePrintDocument.PrinterSettings.PrintRange = Printing.PrintRange.SomePages
                 m_imagePrintDocument.PrinterSettings.FromPage = printPageFrom
                 m_imagePrintDocument.PrinterSettings.ToPage = printPageTo
                 WriteToLog("AtalasoftProPrintPDF", "Limiting page range to " & printPageFrom.ToString & " - " & CStr(printPageTo))
@@ -498,6 +499,7 @@ FetchAtalasoftPageScaleType_Error:
             m_pdfPrinter.Print(m_section & ": " & m_pdfPrinter.InputFileName)
             m_pdfPrinter.CloseDocument(True) 'Close the PDF file and also printing
             WriteToLog("ProPrintPDF", "Completed print job")
+            GnosticeAutoPrintProPrintingPDFs = True
 
         End If ' pdfLoaded = True
 
@@ -508,7 +510,7 @@ FetchAtalasoftPageScaleType_Error:
 
         m_pdfPrinter.Dispose()
         m_pdfPrinter = Nothing
-        Return True
+        Return GnosticeAutoPrintProPrintingPDFs
 
 GnosticeAutoPrintProPrintingPDFs_Error:
         YSUtil_MsgBox("Error occurred.  Reason: " & Err.Description, MsgBoxStyle.OkOnly, m_section & ".ProPrintPDF")

@@ -73,8 +73,8 @@ Namespace Global.Atalasoft.Imaging.WinControls
     End Class
 
     ''' <summary>
-    ''' Prints its images, one a page: those from PrinterSettings.FromPage to ToPage when a From
-    ''' page is set, else all; scaled as ScaleMode says and centred when Center is set.
+    ''' Prints its images, one a page: those from PrinterSettings.FromPage to ToPage when the
+    ''' PrintRange is SomePages, else all; scaled as ScaleMode says and centred when Center is set.
     ''' </summary>
     Public Class ImagePrintDocument
         Inherits PrintDocument
@@ -97,7 +97,7 @@ Namespace Global.Atalasoft.Imaging.WinControls
         Protected Overrides Sub OnBeginPrint(ByVal e As PrintEventArgs)
             m_index = 0
             m_last = m_images.Count - 1
-            If PrinterSettings.FromPage > 0 Then
+            If PrinterSettings.PrintRange = PrintRange.SomePages Then
                 m_index = PrinterSettings.FromPage - 1
                 m_last = Math.Min(m_last, Math.Max(PrinterSettings.ToPage, PrinterSettings.FromPage) - 1)
             End If
