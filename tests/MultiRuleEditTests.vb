@@ -42,6 +42,15 @@ Public Class MultiRuleEditTests
                     Using dialogs As New Dialogs(Handle(Of frmMultiRuleEdit)(Sub(shown) CType(PageSession.Member(shown, "txtPrintAttachmentsFilter"), Control).Text = "*.pdf"))
                         Assert.Equal(DialogResult.OK, New frmMultiRuleEdit With {.OutlookApplication = olApp, .Rules = rules}.ShowDialog())
                     End Using
+                    ' Enter confirms the dialog.
+                    Using dialogs As New Dialogs(Handle(Of frmMultiRuleEdit)(
+                        Sub(shown)
+                            Dim filter As Control = CType(PageSession.Member(shown, "txtPrintAttachmentsFilter"), Control)
+                            filter.Text = "*.doc"
+                            GetType(Control).GetMethod("ProcessDialogKey", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(filter, {Keys.Enter})
+                        End Sub, ""))
+                        Assert.Equal(DialogResult.OK, New frmMultiRuleEdit With {.OutlookApplication = olApp, .Rules = rules}.ShowDialog())
+                    End Using
                     Using dialogs As New Dialogs(Press("Cancel"))
                         Assert.Equal(DialogResult.Cancel, New frmMultiRuleEdit With {.OutlookApplication = olApp, .Rules = rules}.ShowDialog())
                     End Using

@@ -61,25 +61,38 @@ Public Class PrintNowTests
                     End Using
                     Assert.Equal(2, session.Host.Engine.Messages.Count)
 
-                    ' The batch rule prints e-mails only here.
+                    ' The first run saved the batch rule; it prints e-mails only here.
                     Dim rules As CRules = session.Rules()
-                    rules.Add(New CRule With {.RuleId = 1, .Tag = "Print Now (options button)", .Enabled = True, .ConditionTypeAllWanted = True, .WhatToPrintEmailWanted = True, .SettingsPrinterName = "PDF"})
+                    With rules.FindByTag("Print Now (options button)")
+                        .WhatToPrintAttachmentsWanted = False
+                        .SettingsPrinterName = "PDF"
+                    End With
                     rules.Save("")
                     PageSession.Click(session.Host.cmdApply)
+                    ' A delivery report is printed as well.
+                    File.WriteAllText(Path.Combine(session.Store, "Inbox", "report.eml"), "From: Mail Delivery <postmaster@example.com>" & vbCrLf & "Subject: Undeliverable: Invoice 1024" & vbCrLf &
+                        "Date: Tue, 03 Mar 2026 10:00:00 +0000" & vbCrLf & "MIME-Version: 1.0" & vbCrLf & "Content-Type: multipart/report; report-type=delivery-status; boundary=""r""" & vbCrLf & vbCrLf &
+                        "--r" & vbCrLf & "Content-Type: text/plain" & vbCrLf & vbCrLf & "Not delivered." & vbCrLf & "--r--" & vbCrLf)
                     Dim before = JobsNow()
                     PageSession.Click(printNow)
-                    Dim jobs = NewJobs(before, 3)
-                    Assert.Equal({"Welcome", "Sales chart", "Invoice 1024"}, jobs.Select(Function(job) Text.RegularExpressions.Regex.Match(job(0), "Subject: (.*?) Date:").Groups(1).Value))
+                    Dim jobs = NewJobs(before, 4)
+                    Assert.Equal({"Welcome", "Sales chart", "Invoice 1024", "Undeliverable: Invoice 1024"}, jobs.Select(Function(job) Text.RegularExpressions.Regex.Match(job(0), "Subject: (.*?) Date:").Groups(1).Value))
                     Assert.Equal("Folder 1 Of 1", session.Find(Of Control)("lblFolderProgress").Text)
-                    Assert.Equal("Completed Total  = 3", session.Find(Of Control)("lblMailProgress").Text)
+                    Assert.Equal("Completed Total  = 4", session.Find(Of Control)("lblMailProgress").Text)
                     Assert.Equal(4, session.Host.Engine.Messages.Count)
                     Assert.NotEqual(Date.MinValue, session.Rules().Item(0).DateLastUsed)
 
-                    ' Cancel stops after the item being printed.
+                    ' Cancel stops after the item being printed, and no later folder is opened.
+                    Using dialogs As New Dialogs(Pick("Inbox", "Inbox/Projects"))
+                        PageSession.Click(session.Find(Of Control)("cmdPrintNowChooseMultiFolder"))
+                    End Using
+                    PageSession.Click(session.Host.cmdApply)
                     before = JobsNow()
                     PageSession.ClickThenCancel(printNow, session.Find(Of Control)("cmdCancel"))
-                    Dim printed As Integer = NewJobs(before, 3, 8).Count
+                    jobs = NewJobs(before, 3, 8)
+                    Dim printed As Integer = jobs.Count
                     Assert.InRange(printed, 1, 2)
+                    Assert.DoesNotContain(jobs, Function(job) job(0).Contains("Project plan"))
                     Assert.Equal("Print Cancel Total = " & printed, session.Find(Of Control)("lblMailProgress").Text)
                 End Using
             End Sub)

@@ -65,13 +65,22 @@ Public Class RulesListTests
                     EditThrough(form, "cmdEdit", Sub(editor) CType(PageSession.Member(editor, "txtTag"), Control).Text = "Invoices")
                     Assert.Equal("Invoices", session.Rules().Item(0).Tag)
 
+                    ' A double-click on the grid while a new rule's editor is open leaves the new
+                    ' rule in the editor.
+                    EditThrough(form, "cmdAdd",
+                                Sub(editor)
+                                    GetType(Control).GetMethod("OnDoubleClick", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(Grid(form), {EventArgs.Empty})
+                                    CType(PageSession.Member(editor, "txtTag"), Control).Text = "Receipts"
+                                End Sub)
+                    Assert.Equal({"Invoices", "Receipts"}, Enumerable.Range(0, 2).Select(Function(i) session.Rules().Item(i).Tag))
+
                     SelectRows(form, 1)
                     EditThrough(form, "cmdCopyAdd", Sub(editor) Assert.Equal("Invoices", CType(PageSession.Member(editor, "txtTag"), Control).Text))
                     Dim rules As CRules = session.Rules()
-                    Assert.Equal(2, rules.Count)
-                    Assert.Equal("Invoices", rules.Item(1).Tag)
-                    Assert.NotEqual(rules.Item(0).RuleId, rules.Item(1).RuleId)
-                    Assert.Equal(3, Grid(form).Rows.Count)
+                    Assert.Equal(3, rules.Count)
+                    Assert.Equal("Invoices", rules.Item(2).Tag)
+                    Assert.NotEqual(rules.Item(0).RuleId, rules.Item(2).RuleId)
+                    Assert.Equal(4, Grid(form).Rows.Count)
                 End Using
             End Sub)
     End Sub

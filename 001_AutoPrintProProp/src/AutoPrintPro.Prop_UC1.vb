@@ -939,7 +939,7 @@ ErrorHandler:
         Dim olFolderItems As Microsoft.Office.Interop.Outlook.Items
         Dim nItems As Integer
         Dim olEntry As Object
-        Dim aMailItem As Microsoft.Office.Interop.Outlook.MailItem
+        Dim aMailItem As Object
         Dim aRDOSession As RDOSession
         Dim aRDOMail As Redemption.RDOMail
         Dim printStatus As Boolean
@@ -947,6 +947,7 @@ ErrorHandler:
 
         Dim j As Integer = 0
         Dim counter As Integer = 0
+        Dim total As Integer = 0
         Dim folder As String
         Dim entryId As String
         Dim storeId As String
@@ -986,6 +987,7 @@ ErrorHandler:
             rule.WhatToPrintEmailWanted = True
             rule.WhatToPrintAttachmentsWanted = True
             rule.WhatToPrintAttachmentsFilter = "*.*"
+            rules.Add(rule)
         End If
         ' The batch rule is stamped and saved before any folder is opened.
         rule.DateLastUsed = Now
@@ -1078,9 +1080,8 @@ ErrorHandler:
 
                     'try to print it
                     If OutlookTypeName(olEntry) <> "StorageItem" Then
-                        ' Any item whose type name is not StorageItem is assigned to a MailItem
-                        ' variable. An item that cannot be held as a MailItem raises an error
-                        ' here, and the run ends through ErrorHandler.
+                        ' Any item whose type name is not StorageItem (a mail item, a meeting
+                        ' request, a report) is handed to Redemption as it is.
                         aMailItem = olEntry
                         aRDOMail = aRDOSession.GetRDOObjectFromOutlookObject(aMailItem)
                         printStatus = rule.Print(aRDOSession, GlobalShared.m_engine.olApp, m_langStrings, aRDOMail)
@@ -1090,6 +1091,7 @@ ErrorHandler:
                         ' The rules are saved after every item, so the stamped dates persist even
                         ' if the run stops partway.
                         rules.Save("")
+                        total += 1
                     End If
 
                     ' Cancel is checked only after an item finishes. The DoEvents calls above are
@@ -1103,13 +1105,14 @@ ErrorHandler:
                 WriteToLog("PrintNow", "Completed rolling through " & olFolderItems.Count & " items")
                 i = 62
             End If
+            If Not m_keepGoing Then Exit For
         Next
 
         olFolderItems = Nothing
         If m_keepGoing = False Then
-            lblMailProgress.Text = "Print Cancel Total = " & j.ToString()
+            lblMailProgress.Text = "Print Cancel Total = " & total.ToString()
         Else
-            lblMailProgress.Text = "Completed Total  = " & (j - 1).ToString()
+            lblMailProgress.Text = "Completed Total  = " & total.ToString()
         End If
         olFolder = Nothing
         cmdPrintNow.Enabled = True
@@ -1188,6 +1191,7 @@ ErrorHandler:
         Exit Sub
 ErrorHandler:
         YSUtil_MsgBox("Error occurred.  Reason: " & Err.Description, vbOKOnly, "AutoPrintProProp.EditButtonRule")
+        Me.Cursor = Cursors.Arrow
     End Sub
 
     Private Sub CmdEditMSGRule_Click(ByVal sender As Object, ByVal e As EventArgs) Handles cmdEditMSGRule.Click
@@ -1281,6 +1285,7 @@ ErrorHandler:
 
         Dim counter As Integer = 0
         Dim errString As String = String.Empty
+        Dim destinationFileName As String = ""
 
         i = 2
         If m_olApp Is Nothing Then
@@ -1308,6 +1313,7 @@ ErrorHandler:
             rule.WhatToPrintEmailWanted = True
             rule.WhatToPrintAttachmentsWanted = True
             rule.WhatToPrintAttachmentsFilter = "*.*"
+            rules.Add(rule)
         End If
         rule.DateLastUsed = Now
         rules.Save("")
@@ -1350,7 +1356,6 @@ ErrorHandler:
                 'In order to get around that we are going to bring the file into Redemption with the GetMessageFromMsgFile function.
                 'Then, the way Redemption calls functions on that file's tmp file, we can then overwrite the temp file in this
                 ' routine with the IMPORT function of Redemption on the eml file.
-                Dim destinationFileName As String
                 ' The temp name is turned into a .msg path so Redemption opens the copy as an MSG
                 ' file.
                 destinationFileName = YSUtil_GetTempFileName("AutoPrintPro")
@@ -1403,6 +1408,7 @@ ErrorHandler:
 ErrorHandler:
         cmdPrintMSGNow.Enabled = True
         cmdMSGCancel.Enabled = False
+        GlobalShared.MyDeleteFile(destinationFileName)
         YSUtil_MsgBox("Error occurred.  LastLineNumber: " & i & ";  Reason: " & Err.Description, vbOKOnly, "PrintMSGNow")
     End Function
 

@@ -377,6 +377,7 @@ ExitHandler:
 
 ErrorHandler:
         CYSUtil.YSUtil_MsgBox("Error occurred at line " & nLine & ". Reason: " & Err.Description, MsgBoxStyle.OkOnly, "AutoPrintProProp.frmEditRule.Load")
+        m_initializing = False
     End Sub
 
     ''' <summary>

@@ -19,7 +19,6 @@ Partial Public Class frmEditRule
         Dim wildcardPos As Integer
 
         On Error GoTo Failure
-        Cursor = System.Windows.Forms.Cursors.WaitCursor
 
         ' These checks apply only when the "only those" option is chosen. Trim makes a text of
         ' spaces count as empty. With all emails selected, the filter fields are saved without any
@@ -140,6 +139,8 @@ Partial Public Class frmEditRule
             MsgBox("Outlook must be restarted in order to monitor these folders.", , "Auto Print Pro")
         End If
 
+        ' The wait cursor is set once the checks have passed, as each of them can end the handler.
+        Cursor = System.Windows.Forms.Cursors.WaitCursor
         m_rule.Enabled = chkEnabled.Checked
         m_rule.Tag = txtTag.Text
         ' DateCreated is taken back from the text box, while DateModified is set to the time of

@@ -448,6 +448,7 @@ ErrorHandler:
 
         CYSUtil.YSUtil_MsgBox("Error occurred at line number " & iStepNum & ".  Reason: " & Err.Description, MsgBoxResult.Ok, _
             "AutoPrintProProp.frmGridRules.cmdAdd")
+        FillGrid()
         '
     End Sub
 
@@ -486,10 +487,11 @@ ErrorHandler:
     End Sub
 
     ''' <summary>
-    ''' A double-click on the grid behaves exactly like the Edit button.
+    ''' A double-click on the grid behaves exactly like the Edit button, and does nothing while
+    ''' that button is disabled.
     ''' </summary>
     Private Sub grdRules_DoubleClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles grdRules.DoubleClick
-        cmdEdit_Click(sender, e)
+        If cmdEdit.Enabled Then cmdEdit_Click(sender, e)
     End Sub
 
     Private Sub cmdEdit_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdEdit.Click

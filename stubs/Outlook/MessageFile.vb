@@ -72,6 +72,7 @@ Public Class MessageFile
         ReceivedTime = SentOn
         Body = If(eml.TextBody IsNot Nothing, eml.TextBody.GetBodyAsText(), If(eml.HtmlBody IsNot Nothing, eml.HtmlBody.GetBodyAsText(), ""))
         Attachments = eml.Attachments.Select(Function(a) New AttachedFile With {.FileName = a.FileName, .Data = a.Body}).ToList()
+        If eml.Headers.ContentType IsNot Nothing AndAlso eml.Headers.ContentType.MediaType = "multipart/report" Then MessageClass = "REPORT.IPM.Note.NDR"
     End Sub
 
     Private ReadOnly Property StatePath As String

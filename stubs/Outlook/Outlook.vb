@@ -1,8 +1,8 @@
 ' Stand-in for the mail client's object model (Microsoft.Office.Interop.Outlook): a plain mailbox
 ' folder on disk named by the environment variable OUTLOOK_STORE. Each sub-directory is a mail
-' folder, each .eml or .msg file in it a MailItem, and categories.txt at the root holds the
-' category names, one a line. A folder's EntryID is its path relative to the root, its StoreID
-' the store's name.
+' folder, each .eml or .msg file in it a MailItem (a ReportItem for a delivery report), and
+' categories.txt at the root holds the category names, one a line. A folder's EntryID is its path
+' relative to the root, its StoreID the store's name.
 
 Namespace Global.Microsoft.Office.Interop.Outlook
 
@@ -72,7 +72,7 @@ Namespace Global.Microsoft.Office.Interop.Outlook
             If entryID Is Nothing OrElse entryID = "" OrElse Path.IsPathRooted(entryID) OrElse entryID.Contains("..") OrElse Not File.Exists(Path.Combine(m_root, entryID)) Then
                 Throw New System.Runtime.InteropServices.COMException("The operation failed. An object could not be found.")
             End If
-            Return New MailItem(Path.Combine(m_root, entryID), entryID)
+            Return MessageItem.Open(Path.Combine(m_root, entryID), entryID)
         End Function
 
         ''' <summary>
@@ -149,7 +149,7 @@ Namespace Global.Microsoft.Office.Interop.Outlook
         Public ReadOnly Property Items As Items
             Get
                 Dim files = Directory.GetFiles(FullPath).Where(Function(f) f.EndsWith(".eml", StringComparison.OrdinalIgnoreCase) OrElse f.EndsWith(".msg", StringComparison.OrdinalIgnoreCase)).OrderBy(Function(f) f)
-                Return New Items(files.Select(Function(f) New MailItem(f, If(m_entryID = ".", "", m_entryID & "/") & Path.GetFileName(f))))
+                Return New Items(files.Select(Function(f) MessageItem.Open(f, If(m_entryID = ".", "", m_entryID & "/") & Path.GetFileName(f))))
             End Get
         End Property
 
@@ -189,9 +189,9 @@ Namespace Global.Microsoft.Office.Interop.Outlook
     Public Class Items
         Implements IEnumerable
 
-        Private m_items As List(Of MailItem)
+        Private m_items As List(Of MessageItem)
 
-        Friend Sub New(ByVal items As IEnumerable(Of MailItem))
+        Friend Sub New(ByVal items As IEnumerable(Of MessageItem))
             m_items = items.ToList()
         End Sub
 
@@ -211,7 +211,7 @@ Namespace Global.Microsoft.Office.Interop.Outlook
         ''' Sorts by "[ReceivedTime]" (or "[Subject]"), descending when asked.
         ''' </summary>
         Public Sub Sort(ByVal [property] As String, Optional ByVal descending As Object = False)
-            Dim keyed As Func(Of MailItem, Object) = Function(m) m.ReceivedTime
+            Dim keyed As Func(Of MessageItem, Object) = Function(m) m.ReceivedTime
             If [property] = "[Subject]" Then keyed = Function(m) m.Subject
             m_items = If(CBool(descending), m_items.OrderByDescending(keyed), m_items.OrderBy(keyed)).ToList()
         End Sub
@@ -223,13 +223,45 @@ Namespace Global.Microsoft.Office.Interop.Outlook
     End Class
 
     Public Class MailItem
+        Inherits MessageItem
+
+        Friend Sub New(ByVal filePath As String, ByVal entryID As String)
+            MyBase.New(filePath, entryID)
+        End Sub
+    End Class
+
+    ''' <summary>
+    ''' A delivery report (message class REPORT.*): an item of the folder that is not a MailItem.
+    ''' </summary>
+    Public Class ReportItem
+        Inherits MessageItem
+
+        Friend Sub New(ByVal filePath As String, ByVal entryID As String)
+            MyBase.New(filePath, entryID)
+        End Sub
+    End Class
+
+    ''' <summary>
+    ''' What the items of a folder share: the message file behind them.
+    ''' </summary>
+    Public MustInherit Class MessageItem
 
         Private m_message As OutlookStandIn.MessageFile
 
-        Friend Sub New(ByVal filePath As String, ByVal entryID As String)
+        Protected Sub New(ByVal filePath As String, ByVal entryID As String)
             Me.FilePath = filePath
             Me.EntryID = entryID
         End Sub
+
+        ''' <summary>
+        ''' The item of a message file, by its message class.
+        ''' </summary>
+        Friend Shared Function Open(ByVal filePath As String, ByVal entryID As String) As MessageItem
+            Dim message As New OutlookStandIn.MessageFile(filePath)
+            Dim item As MessageItem = If(message.MessageClass.StartsWith("REPORT."), CType(New ReportItem(filePath, entryID), MessageItem), New MailItem(filePath, entryID))
+            item.m_message = message
+            Return item
+        End Function
 
         ''' <summary>
         ''' The message file behind the item.

@@ -34,7 +34,7 @@ Public Class RDOSession
     End Property
 
     Public Function GetRDOObjectFromOutlookObject(ByVal outlookObject As Object) As RDOMail
-        Dim item As Microsoft.Office.Interop.Outlook.MailItem = outlookObject
+        Dim item As Microsoft.Office.Interop.Outlook.MessageItem = outlookObject
         Return New RDOMail(item.FilePath, item.EntryID)
     End Function
 
