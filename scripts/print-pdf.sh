@@ -4,5 +4,5 @@
 set -euo pipefail
 top=$(cd "$(dirname "$0")/.." && pwd)
 bash "$top/scripts/install.sh"
-dotnet build "$top/002_PrintHelperEx/src/PrintHelperEx.vbproj" -nologo -v quiet -clp:ErrorsOnly
+dotnet build "$top/PrintHelperEx/PrintHelperEx.vbproj" -nologo -v quiet -clp:ErrorsOnly
 MONO_IOMAP=all xvfb-run -a mono "$top/bin/PrintHelperEx.exe" "$(realpath "$1")"
