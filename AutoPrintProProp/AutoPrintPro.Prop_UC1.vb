@@ -384,12 +384,13 @@ ErrorHandler:
         vsIndexTab1.ScrollToSelectedTab()
 
         lstPrintNowFolderName.ClearItems()
-        ' The dictionary must exist before InitializeIt fills it and before LoadIt lists it.
+        ' The dictionary must exist before LoadPrintNowFolders fills it and before
+        ' ShowPrintNowFolders lists it.
         m_synchronizeFolderList = New Dictionary(Of String, ElnetoShared.CFolder)
 
-        InitializeIt()
+        LoadPrintNowFolders()
 
-        LoadIt()
+        ShowPrintNowFolders()
 
         ' The flag is cleared last, after every load step that can raise change events.
         m_isDirty = False
@@ -399,7 +400,7 @@ ErrorHandler:
     Private Sub UserControl_Terminate()
         m_host = Nothing
     End Sub
-    Private Sub InitializeIt()
+    Private Sub LoadPrintNowFolders()
         Dim folderCount As Integer
         Dim myFolder As ElnetoShared.CFolder
 
@@ -414,7 +415,7 @@ ErrorHandler:
             myFolder.StoreId = GetSetting(YSUtil_GetAppTitle, "AutoPrintPro", "PrintNowFolderStoreId" & i, "")
             ' The key joins the entry ID and the store ID. Dictionary.Add throws when a key is
             ' already present, so two saved slots holding the same pair stop this loop, and the
-            ' exception leaves InitializeIt.
+            ' exception leaves LoadPrintNowFolders.
             m_synchronizeFolderList.Add(myFolder.EntryId & ":" & myFolder.StoreId, myFolder)
             myFolder = Nothing
         Next
@@ -424,7 +425,7 @@ ErrorHandler:
         lblMsgProgress.Text = ""
     End Sub
 
-    Private Sub LoadIt()
+    Private Sub ShowPrintNowFolders()
         'load the list of chosen folders
         lstPrintNowFolderName.ColumnHeaders = False
         lstPrintNowFolderName.ExtendRightColumn = True
@@ -442,7 +443,7 @@ ErrorHandler:
         Dim response As String
 
         Dim myRules As CRules
-        Dim bChangesDetected As Boolean
+        Dim bSucceeded As Boolean
         Dim myCommand As String
         Dim folderPath As String
         Dim myMessage As String
@@ -459,12 +460,12 @@ ErrorHandler:
             myRules = New CRules
             ' The flag first records whether the current rules loaded, then whether the copy
             ' saved.
-            bChangesDetected = myRules.Load("")
-            If Not bChangesDetected Then
+            bSucceeded = myRules.Load("")
+            If Not bSucceeded Then
                 MsgBox("Could not load the rules.", , "Auto Print Pro")
             Else
-                bChangesDetected = myRules.Save(response)
-                If Not bChangesDetected Then
+                bSucceeded = myRules.Save(response)
+                If Not bSucceeded Then
                     MsgBox("Warning: Could not backup the rules. Please try with a different folder or file name.", , "Auto Print Pro")
                 Else
                     myCommand = "cmdBackup.Click"
@@ -534,7 +535,6 @@ ErrorHandler:
         Dim response As Boolean
 
         Dim myRules As CRules
-        Dim bChangesDetected As Boolean
         Dim folderPath As String
         Dim myCommand As String
         Dim myMessage As String
@@ -856,8 +856,8 @@ LoadValues_Error:
         If response Then
             lstPrintNowFolderName.ClearItems()
             ' The count is written before the slots. Slots past the new count are left in the
-            ' registry but never read back, because InitializeIt stops at the count. For example,
-            ' going from 5 folders to 3 leaves slots 3 and 4 behind.
+            ' registry but never read back, because LoadPrintNowFolders stops at the count. For
+            ' example, going from 5 folders to 3 leaves slots 3 and 4 behind.
             SaveSetting(YSUtil_GetAppTitle, "AutoPrintPro", "PrintNowFolderCount", m_synchronizeFolderList.Count.ToString)
 
             i = 0
@@ -909,7 +909,8 @@ ErrorHandler:
         If response Then
             lstPrintNowFolderName.ClearItems()
             ' This uses the same slot layout as the single-folder handler: a count, then Name,
-            ' EntryId and StoreId per index from 0. InitializeIt reads it back in the same form.
+            ' EntryId and StoreId per index from 0. LoadPrintNowFolders reads it back in the same
+            ' form.
             SaveSetting(YSUtil_GetAppTitle, "AutoPrintPro", "PrintNowFolderCount", m_synchronizeFolderList.Count.ToString)
             i = 0
             For Each entry As KeyValuePair(Of String, ElnetoShared.CFolder) In m_synchronizeFolderList
@@ -943,7 +944,7 @@ ErrorHandler:
         Dim aRDOSession As RDOSession
         Dim aRDOMail As Redemption.RDOMail
         Dim printStatus As Boolean
-        Dim i As Integer
+        Dim lineNumber As Integer
 
         Dim j As Integer = 0
         Dim counter As Integer = 0
@@ -956,11 +957,11 @@ ErrorHandler:
 
         On Error GoTo ErrorHandler
         errString = ""
-        ' i is a progress marker reported as LastLineNumber in the error message. It is also
-        ' reused as a plain value, so it only shows roughly where a failure happened.
-        i = 2
+        ' lineNumber is a progress marker reported as LastLineNumber in the error message. It is
+        ' also reset to 0 along the way, so it only shows roughly where a failure happened.
+        lineNumber = 2
         If m_olApp Is Nothing Then
-            i = 3
+            lineNumber = 3
             m_olApp = New Microsoft.Office.Interop.Outlook.Application
         End If
 
@@ -994,7 +995,7 @@ ErrorHandler:
         rules.Save("")
         WriteToLog("ProcessNow", "Batch Rule: " & rule.AsXML)
 
-        i = 0
+        lineNumber = 0
         j = 0
 
         m_keepGoing = True
@@ -1004,7 +1005,7 @@ ErrorHandler:
         Dim totalFolders As Integer
 
         totalFolders = m_synchronizeFolderList.Count
-        i = 24
+        lineNumber = 24
         ' With no folders chosen, the buttons are restored and False is returned before anything
         ' prints.
         If totalFolders = 0 Then
@@ -1015,7 +1016,7 @@ ErrorHandler:
             Return False
         End If
 
-        i = 26
+        lineNumber = 26
         oNSpace = m_olApp.GetNamespace("MAPI")
 
         For Each entry As KeyValuePair(Of String, ElnetoShared.CFolder) In m_synchronizeFolderList
@@ -1024,7 +1025,7 @@ ErrorHandler:
             entryId = entry.Value.EntryId
             storeId = entry.Value.StoreId
 
-            i = 28
+            lineNumber = 28
             olFolder = Nothing
             ' Resume Next lets a failed lookup leave olFolder as Nothing instead of jumping to
             ' ErrorHandler. The entry ID is tried alone first, then with the store ID. A folder
@@ -1047,23 +1048,23 @@ ErrorHandler:
             ' ErrorHandler.
             On Error GoTo ErrorHandler
 
-            i = 30
+            lineNumber = 30
             If olFolder Is Nothing = False Then
                 'set sort order to receivedtime for all olFolderItems
-                i = 34
+                lineNumber = 34
                 olFolderItems = olFolder.Items
                 ' Passing False sorts ascending, so items print oldest first. Item(j) below
                 ' follows this sorted order.
                 olFolderItems.Sort("[ReceivedTime]", False)
 
-                i = 35
+                lineNumber = 35
                 System.Windows.Forms.Application.DoEvents()
 
                 WriteToLog("PrintNow", "Folder " & counter & " of " & totalFolders & ": " & olFolder.Name)
                 lblFolderProgress.Text = "Folder " & counter & " Of " & totalFolders
 
                 'roll through all messages in this folder
-                i = 38
+                lineNumber = 38
                 nItems = olFolderItems.Count
                 WriteToLog("PrintNow", "Preparing to roll through " & nItems & " items")
                 ' Outlook collections are 1-based, so j runs from 1 to nItems.
@@ -1071,11 +1072,11 @@ ErrorHandler:
                     'grab a reference to the outlook item
                     olEntry = olFolderItems.Item(j)
 
-                    i = 39
+                    lineNumber = 39
                     lblMailProgress.Text = "Printing item " & j & " of " & olFolderItems.Count
                     lblMailProgress.Refresh()
                     System.Windows.Forms.Application.DoEvents()
-                    i = 40
+                    lineNumber = 40
                     WriteToLog("ProcessNow", "Item " & j & " of " & nItems & ": " & olEntry.Subject)
 
                     'try to print it
@@ -1103,7 +1104,7 @@ ErrorHandler:
 
                 Next
                 WriteToLog("PrintNow", "Completed rolling through " & olFolderItems.Count & " items")
-                i = 62
+                lineNumber = 62
             End If
             If Not m_keepGoing Then Exit For
         Next
@@ -1126,7 +1127,7 @@ ErrorHandler:
 ErrorHandler:
         cmdPrintNow.Enabled = True
         cmdCancel.Enabled = False
-        YSUtil_MsgBox("Error occurred.  LastLineNumber: " & i & ";  Reason: " & Err.Description, vbOKOnly, "ProcessNow")
+        YSUtil_MsgBox("Error occurred.  LastLineNumber: " & lineNumber & ";  Reason: " & Err.Description, vbOKOnly, "ProcessNow")
     End Function
 
     Private Sub CmdEditRule_Click(ByVal sender As Object, ByVal e As EventArgs) Handles cmdEditRule.Click
@@ -1280,16 +1281,16 @@ ErrorHandler:
         Dim aRDOMail As Redemption.RDOMail
         Dim printStatus As Boolean
 
-        Dim i As Integer
+        Dim lineNumber As Integer
         Dim j As Integer
 
         Dim counter As Integer = 0
         Dim errString As String = String.Empty
         Dim destinationFileName As String = ""
 
-        i = 2
+        lineNumber = 2
         If m_olApp Is Nothing Then
-            i = 4
+            lineNumber = 4
             m_olApp = New Microsoft.Office.Interop.Outlook.Application
         End If
 
@@ -1319,27 +1320,27 @@ ErrorHandler:
         rules.Save("")
         WriteToLog("ProcessNow", "Batch Rule: " & rule.AsXML)
 
-        i = 0
+        lineNumber = 0
         j = 0
 
         m_keepGoing = True
         cmdPrintMSGNow.Enabled = False
         cmdMSGCancel.Enabled = True
 
-        i = 6
+        lineNumber = 6
         System.Windows.Forms.Application.DoEvents()
 
-        i = 8
+        lineNumber = 8
         ' The loop walks the rows of the file list, not m_MsgSourceFolder, so it prints whatever
         ' the last scan listed.
         For j = 0 To lstPrintNowFileList.ListCount - 1
             WriteToLog("PrintMSGNow", "Preparing to roll through " & lstPrintNowFileList.ListCount & " items")
 
-            i = 10
+            lineNumber = 10
             lblMsgProgress.Text = "Printing item " & j + 1 & " of " & lstPrintNowFileList.ListCount.ToString()
             lblMsgProgress.Refresh()
             System.Windows.Forms.Application.DoEvents()
-            i = 12
+            lineNumber = 12
             ' Rows are 0-based. Column 0 holds the full path that DirectoryScan added.
             Dim filename As String = lstPrintNowFileList.GetItemText(j, 0).ToString()
             Dim fileExtension As String
@@ -1359,9 +1360,9 @@ ErrorHandler:
                 ' The temp name is turned into a .msg path so Redemption opens the copy as an MSG
                 ' file.
                 destinationFileName = YSUtil_GetTempFileName("AutoPrintPro")
-                i = 14
+                lineNumber = 14
                 GlobalShared.MyDeleteFile(destinationFileName)
-                i = 16
+                lineNumber = 16
                 destinationFileName = destinationFileName.Replace(".tmp", ".msg")
                 'The copy file is so we have an msg file to import the eml file into.
                 My.Computer.FileSystem.CopyFile(My.Application.Info.DirectoryPath & "\EML.Msg", destinationFileName)
@@ -1386,7 +1387,7 @@ ErrorHandler:
                 WriteToLog("PrintMSGNow", "KeepGoing: " & m_keepGoing)
                 Exit For
             End If
-            i = 18
+            lineNumber = 18
         Next
         WriteToLog("PrintMSGNow", "Completed rolling through " & lstPrintNowFileList.ListCount.ToString() & " items")
 
@@ -1409,7 +1410,7 @@ ErrorHandler:
         cmdPrintMSGNow.Enabled = True
         cmdMSGCancel.Enabled = False
         GlobalShared.MyDeleteFile(destinationFileName)
-        YSUtil_MsgBox("Error occurred.  LastLineNumber: " & i & ";  Reason: " & Err.Description, vbOKOnly, "PrintMSGNow")
+        YSUtil_MsgBox("Error occurred.  LastLineNumber: " & lineNumber & ";  Reason: " & Err.Description, vbOKOnly, "PrintMSGNow")
     End Function
 
     Private Sub CmdMSGCancel_Click(ByVal sender As Object, ByVal e As EventArgs) Handles cmdMSGCancel.Click

@@ -18,13 +18,13 @@ Partial Public Class frmEditRule
 		SetDirty()
 	End Sub
 	Private Sub txtWordFromPage_TextChanged(sender As Object, e As EventArgs) Handles txtWordFromPage.TextChanged
-		Dim x As String
-		Dim y As String
+		Dim fromPage As String
+		Dim toPage As String
 		SetDirty()
 		Try
-			x = txtWordFromPage.Text
-			y = txtWordToPage.Text
-			If x.Length > 0 AndAlso y.Length > 0 Then
+			fromPage = txtWordFromPage.Text
+			toPage = txtWordToPage.Text
+			If fromPage.Length > 0 AndAlso toPage.Length > 0 Then
 				' Empty fields are skipped, and a non-numeric entry makes CInt throw, which the
 				' Catch swallows, so the To page is left as typed. For example, From 5 with To 3
 				' sets To to 5, and that in turn raises the To handler.
@@ -43,13 +43,13 @@ Partial Public Class frmEditRule
 		SetDirty()
 	End Sub
 	Private Sub txtPDFFromPage_TextChanged(sender As Object, e As EventArgs) Handles txtPDFFromPage.TextChanged
-		Dim x As String
-		Dim y As String
+		Dim fromPage As String
+		Dim toPage As String
 		SetDirty()
 		Try
-			x = txtPDFFromPage.Text
-			y = txtPDFToPage.Text
-			If x.Length > 0 AndAlso y.Length > 0 Then
+			fromPage = txtPDFFromPage.Text
+			toPage = txtPDFToPage.Text
+			If fromPage.Length > 0 AndAlso toPage.Length > 0 Then
 				If CInt(txtPDFFromPage.Text) > CInt(txtPDFToPage.Text) Then _
 				  txtPDFToPage.Text = txtPDFFromPage.Text
 			End If
@@ -65,13 +65,13 @@ Partial Public Class frmEditRule
 		SetDirty()
 	End Sub
 	Private Sub txtImageFromPage_TextChanged(sender As Object, e As EventArgs) Handles txtImageFromPage.TextChanged
-		Dim x As String
-		Dim y As String
+		Dim fromPage As String
+		Dim toPage As String
 		SetDirty()
 		Try
-			x = txtImageFromPage.Text
-			y = txtImageToPage.Text
-			If x.Length > 0 AndAlso y.Length > 0 Then
+			fromPage = txtImageFromPage.Text
+			toPage = txtImageToPage.Text
+			If fromPage.Length > 0 AndAlso toPage.Length > 0 Then
 				If CInt(txtImageFromPage.Text) > CInt(txtImageToPage.Text) Then _
 				  txtImageToPage.Text = txtImageFromPage.Text
 			End If

@@ -64,7 +64,7 @@ Partial Public Class frmMultiRuleEdit
         Exit Sub
     End Sub
 
-    Private Sub frmEditRule_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.Load
+    Private Sub frmMultiRuleEdit_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.Load
 
         On Error GoTo ErrHandler
 
