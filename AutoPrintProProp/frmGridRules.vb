@@ -346,7 +346,6 @@ ErrorHandler:
 
     Private Sub cmdAdd_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmdAdd.Click
         Dim fldr As AutoPrintPro.AutoPrintProShared.COutlookFolder
-        Dim mftInbox As Outlook.MAPIFolder
         Dim iStepNum As Integer = 2
         On Error GoTo ErrorHandler
         '
@@ -397,7 +396,7 @@ ErrorHandler:
             '
             fldr = New AutoPrintPro.AutoPrintProShared.COutlookFolder()
             fldr.Name = "Inbox"
-            mftInbox = fldr.FetchOutlookFolder(m_olApp)
+            fldr.FetchOutlookFolder(m_olApp)
             m_rule.MonitoredFolderList.Add(fldr)
             '
             ' default the category to update if the print fails to Red

@@ -185,8 +185,7 @@ StartPrintingPDFs_Error:
         
         ' StandardPrintController prints with no status dialog, which keeps the hidden helper from
         ' showing a window.
-        Dim printController As System.Drawing.Printing.StandardPrintController = New System.Drawing.Printing.StandardPrintController()
-        m_imagePrintDocument.PrintController = printController
+        m_imagePrintDocument.PrintController = New System.Drawing.Printing.StandardPrintController()
         m_imagePrintDocument.Center = True
         ' The section name and file name identify the job in the printer queue.
         m_imagePrintDocument.DocumentName = m_section & ": " & Path.GetFileName(strPath)
@@ -278,8 +277,7 @@ AtalasoftPrintPDF_Error:
 
         ' The Pro path also prints without a status dialog. Centering here follows the section's
         ' PDFAutoCenterWanted setting.
-        Dim printController As System.Drawing.Printing.StandardPrintController = New System.Drawing.Printing.StandardPrintController()
-        m_imagePrintDocument.PrintController = printController
+        m_imagePrintDocument.PrintController = New System.Drawing.Printing.StandardPrintController()
         m_imagePrintDocument.Center = CType(GetSetting(m_appTitle, m_section, "PDFAutoCenterWanted", False), Boolean)
         m_imagePrintDocument.DocumentName = m_section & ": " & Path.GetFileName(strPath)
         ' With OriginAtMargins True the drawing origin follows the margins, so saved margins move
@@ -403,7 +401,6 @@ FetchAtalasoftPageScaleType_Error:
 
         
         On Error GoTo GnosticeAutoPrintProPrintingPDFs_Error
-        Dim ret As Boolean
         Dim pageSettings As System.Drawing.Printing.PageSettings
         Dim printerName As String = GetSetting(m_appTitle, m_section, "SettingsPrinterName", "")
         GnosticeAutoPrintProPrintingPDFs = False
@@ -514,8 +511,7 @@ FetchAtalasoftPageScaleType_Error:
 
 GnosticeAutoPrintProPrintingPDFs_Error:
         YSUtil_MsgBox("Error occurred.  Reason: " & Err.Description, MsgBoxStyle.OkOnly, m_section & ".ProPrintPDF")
-        ' ret is never assigned, so the error path always returns False.
-        GnosticeAutoPrintProPrintingPDFs = ret
+        GnosticeAutoPrintProPrintingPDFs = False
         Exit Function
 
 
@@ -931,7 +927,6 @@ AdobeStartPrintingPDFs_Error:
     ''' </summary>
     Public Function ForceProcessTermination(ByRef processExeName As String) As Boolean
 
-        Dim ret As Boolean = False
         Dim processes() As System.Diagnostics.Process
         Dim runningProcess As System.Diagnostics.Process
         Dim i, iMin, iMax As Integer
@@ -946,8 +941,7 @@ AdobeStartPrintingPDFs_Error:
                 runningProcess = Nothing
             Next
         End If
-        ret = True
-        Return ret
+        Return True
 
     End Function
     ''' <summary>
