@@ -61,14 +61,14 @@ Public Class frmGridRules
     Private Sub frmGridRules_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
         ' These keys must match the ones read in InitializeGrid. The Rule Id column width is never
         ' saved and is always reset to 30.
-        SaveSetting(CYSUtil.YSUtil_GetAppTitle, "AutoPrintPro", "WidthGridRulesEnabled", CStr(Me.grdRules.Cols(m_colEnabled).Width))
-        SaveSetting(CYSUtil.YSUtil_GetAppTitle, "AutoPrintPro", "WidthGridRulesTag", CStr(Me.grdRules.Cols(m_colTag).Width))
-        SaveSetting(CYSUtil.YSUtil_GetAppTitle, "AutoPrintPro", "WidthGridRulesDateCreated", CStr(Me.grdRules.Cols(m_colDateCreated).Width))
-        SaveSetting(CYSUtil.YSUtil_GetAppTitle, "AutoPrintPro", "WidthGridRulesDateLastUsed", CStr(Me.grdRules.Cols(m_colDateLastUsed).Width))
-        SaveSetting(CYSUtil.YSUtil_GetAppTitle, "AutoPrintPro", "WidthGridRulesFolderName", CStr(Me.grdRules.Cols(m_colFolderName).Width))
-        SaveSetting(CYSUtil.YSUtil_GetAppTitle, "AutoPrintPro", "WidthGridRulesConditions", CStr(Me.grdRules.Cols(m_colConditions).Width))
-        SaveSetting(CYSUtil.YSUtil_GetAppTitle, "AutoPrintPro", "WidthGridRulesPrinterName", CStr(Me.grdRules.Cols(m_colPrinterName).Width))
-        SaveSetting(CYSUtil.YSUtil_GetAppTitle, "AutoPrintPro", "WidthGridRulesActions", CStr(Me.grdRules.Cols(m_colActions).Width))
+        SaveSetting(CYSUtil.YSUtil_GetAppTitle, "AutoPrintPro", m_prefWidthGridRulesEnabled, CStr(Me.grdRules.Cols(m_colEnabled).Width))
+        SaveSetting(CYSUtil.YSUtil_GetAppTitle, "AutoPrintPro", m_prefWidthGridRulesTag, CStr(Me.grdRules.Cols(m_colTag).Width))
+        SaveSetting(CYSUtil.YSUtil_GetAppTitle, "AutoPrintPro", m_prefWidthGridRulesDateCreated, CStr(Me.grdRules.Cols(m_colDateCreated).Width))
+        SaveSetting(CYSUtil.YSUtil_GetAppTitle, "AutoPrintPro", m_prefWidthGridRulesDateLastUsed, CStr(Me.grdRules.Cols(m_colDateLastUsed).Width))
+        SaveSetting(CYSUtil.YSUtil_GetAppTitle, "AutoPrintPro", m_prefWidthGridRulesFolderName, CStr(Me.grdRules.Cols(m_colFolderName).Width))
+        SaveSetting(CYSUtil.YSUtil_GetAppTitle, "AutoPrintPro", m_prefWidthGridRulesConditions, CStr(Me.grdRules.Cols(m_colConditions).Width))
+        SaveSetting(CYSUtil.YSUtil_GetAppTitle, "AutoPrintPro", m_prefWidthGridRulesPrinterName, CStr(Me.grdRules.Cols(m_colPrinterName).Width))
+        SaveSetting(CYSUtil.YSUtil_GetAppTitle, "AutoPrintPro", m_prefWidthGridRulesActions, CStr(Me.grdRules.Cols(m_colActions).Width))
     End Sub
 
     Private Sub cmdOk_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdOk.Click
@@ -172,7 +172,7 @@ ErrorHandler:
         ' and the handler ends setup at that point.
         grdRules.Cols.Item(m_colEnabled).Width = CInt(GetSetting(CYSUtil.YSUtil_GetAppTitle, _
                                                                  "AutoPrintPro", _
-                                                                 "WidthGridRulesEnabled", 50))
+                                                                 m_prefWidthGridRulesEnabled, 50))
         grdRules.Cols.Item(m_colEnabled).AllowEditing = False
         '
         grdRules.Cols.Item(m_colTag).Caption = "Name/Description"
@@ -181,7 +181,7 @@ ErrorHandler:
         grdRules.Cols.Item(m_colTag).DataType = GetType(String)
         grdRules.Cols.Item(m_colTag).Width = CInt(GetSetting(CYSUtil.YSUtil_GetAppTitle, _
                                                              "AutoPrintPro", _
-                                                             "WidthGridRulesTag", 100))
+                                                             m_prefWidthGridRulesTag, 100))
         grdRules.Cols.Item(m_colTag).AllowEditing = False
         '
         grdRules.Cols.Item(m_colDateCreated).Caption = "Date Created"
@@ -190,7 +190,7 @@ ErrorHandler:
         grdRules.Cols.Item(m_colDateCreated).DataType = GetType(String)
         grdRules.Cols.Item(m_colDateCreated).Width = CInt(GetSetting(CYSUtil.YSUtil_GetAppTitle, _
                                                                      "AutoPrintPro", _
-                                                                     "WidthGridRulesDateCreated", 100))
+                                                                     m_prefWidthGridRulesDateCreated, 100))
         grdRules.Cols.Item(m_colDateCreated).AllowEditing = False
         '
         grdRules.Cols.Item(m_colDateLastUsed).Caption = "Date Last Used"
@@ -199,7 +199,7 @@ ErrorHandler:
         grdRules.Cols.Item(m_colDateLastUsed).DataType = GetType(String)
         grdRules.Cols.Item(m_colDateLastUsed).Width = CInt(GetSetting(CYSUtil.YSUtil_GetAppTitle, _
                                                                       "AutoPrintPro", _
-                                                                      "WidthGridRulesDateLastUsed", 100))
+                                                                      m_prefWidthGridRulesDateLastUsed, 100))
         grdRules.Cols.Item(m_colDateLastUsed).AllowEditing = False
         '
         grdRules.Cols.Item(m_colFolderName).Caption = "Folder(s)"
@@ -208,7 +208,7 @@ ErrorHandler:
         grdRules.Cols.Item(m_colFolderName).DataType = GetType(String)
         grdRules.Cols.Item(m_colFolderName).Width = CInt(GetSetting(CYSUtil.YSUtil_GetAppTitle, _
                                                                     "AutoPrintPro", _
-                                                                    "WidthGridRulesFolderName", 150))
+                                                                    m_prefWidthGridRulesFolderName, 150))
         grdRules.Cols.Item(m_colFolderName).AllowEditing = False
         '
         grdRules.Cols.Item(m_colConditions).Caption = "Conditions"
@@ -217,7 +217,7 @@ ErrorHandler:
         grdRules.Cols.Item(m_colConditions).DataType = GetType(String)
         grdRules.Cols.Item(m_colConditions).Width = CInt(GetSetting(CYSUtil.YSUtil_GetAppTitle, _
                                                                     "AutoPrintPro", _
-                                                                    "WidthGridRulesConditions", 250))
+                                                                    m_prefWidthGridRulesConditions, 250))
         grdRules.Cols.Item(m_colConditions).AllowEditing = False
         '
         grdRules.Cols.Item(m_colPrinterName).Caption = "Printer"
@@ -226,7 +226,7 @@ ErrorHandler:
         grdRules.Cols.Item(m_colPrinterName).DataType = GetType(String)
         grdRules.Cols.Item(m_colPrinterName).Width = CInt(GetSetting(CYSUtil.YSUtil_GetAppTitle, _
                                                                      "AutoPrintPro", _
-                                                                     "WidthGridRulesPrinterName", 150))
+                                                                     m_prefWidthGridRulesPrinterName, 150))
         grdRules.Cols.Item(m_colPrinterName).AllowEditing = False
         '
         grdRules.Cols.Item(m_colActions).Caption = "Actions"
@@ -235,7 +235,7 @@ ErrorHandler:
         grdRules.Cols.Item(m_colActions).DataType = GetType(String)
         grdRules.Cols.Item(m_colActions).Width = CInt(GetSetting(CYSUtil.YSUtil_GetAppTitle, _
                                                                  "AutoPrintPro", _
-                                                                 "WidthGridRulesActions", 250))
+                                                                 m_prefWidthGridRulesActions, 250))
         grdRules.Cols.Item(m_colActions).AllowEditing = False
         '
         grdRules.Rows.DefaultSize = CInt(GetSetting(CYSUtil.YSUtil_GetAppTitle, _
