@@ -1,5 +1,5 @@
 ''' <summary>
-''' Jobs 8 and 9: the rules backed up to a chosen file and restored from one.
+''' The rules backed up to a chosen file and restored from one.
 ''' </summary>
 Public Class BackupRestoreTests
 

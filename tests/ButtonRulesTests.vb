@@ -1,7 +1,7 @@
 Imports AutoPrintProProp
 
 ''' <summary>
-''' Jobs 6 and 7: the rules of the five toolbar buttons and of the two batch prints, edited from
+''' The rules of the five toolbar buttons and of the two batch prints, edited from
 ''' the page.
 ''' </summary>
 Public Class ButtonRulesTests

@@ -1,7 +1,7 @@
 Imports AutoPrintProProp
 
 ''' <summary>
-''' Job 13: the multi-rule edit dialog, opened by a caller with rules and the mail client.
+''' The multi-rule edit dialog, opened by a caller with rules and the mail client.
 ''' </summary>
 Public Class MultiRuleEditTests
 

@@ -1,5 +1,5 @@
 ''' <summary>
-''' Jobs 1 to 3: the page opens with its saved options, changes reach the host and Apply saves
+''' The page opens with its saved options, changes reach the host and Apply saves
 ''' them, hot help reaches the host.
 ''' </summary>
 Public Class PageTests

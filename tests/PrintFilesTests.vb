@@ -1,5 +1,5 @@
 ''' <summary>
-''' Job 12: Print MSG/EML: a directory's .msg and .eml files listed and printed.
+''' Print MSG/EML: a directory's .msg and .eml files listed and printed.
 ''' </summary>
 Public Class PrintFilesTests
 

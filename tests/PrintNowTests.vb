@@ -1,5 +1,5 @@
 ''' <summary>
-''' Jobs 10 and 11: the Print Now folders chosen on the page, and printing them.
+''' The Print Now folders chosen on the page, and printing them.
 ''' </summary>
 Public Class PrintNowTests
 

@@ -1,7 +1,7 @@
 Imports AutoPrintProProp
 
 ''' <summary>
-''' Job 5: the rule editor, opened from the rules list.
+''' The rule editor, opened from the rules list.
 ''' </summary>
 Public Class RuleEditorTests
 

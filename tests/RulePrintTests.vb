@@ -1,5 +1,5 @@
 ''' <summary>
-''' Job 14: a rule prints a message of the store, as Print Now hands it on.
+''' A rule prints a message of the store, as Print Now hands it on.
 ''' </summary>
 Public Class RulePrintTests
     Implements IDisposable

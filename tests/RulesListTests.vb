@@ -1,7 +1,7 @@
 Imports AutoPrintProProp
 
 ''' <summary>
-''' Job 4: the rules list opened from the page.
+''' The rules list opened from the page.
 ''' </summary>
 Public Class RulesListTests
 
